@@ -1,0 +1,94 @@
+Partial Public Class Form81
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+
+    '記入禁止半角数字のみ
+    Private Sub TextBox_KeyPress(
+            sender As Object,
+            e As System.Windows.Forms.KeyPressEventArgs
+            ) Handles TextBox1.KeyPress,
+                TextBox2.KeyPress,
+                TextBox3.KeyPress
+
+        ' Keys.D0 to Keys.D9 share their codes with the characters "0" to "9", so only digits and
+        ' Backspace get through; anything else is dropped by setting Handled.
+        If (e.KeyChar < ChrW(Keys.D0) OrElse ChrW(Keys.D9) < e.KeyChar) AndAlso
+                e.KeyChar <> ControlChars.Back Then e.Handled = True
+    End Sub
+
+    ''' <summary>
+    ''' Arrow keys step one box at a time and do not wrap: box 1 ignores Left and box 3 ignores
+    ''' Right.
+    ''' </summary>
+    Private Sub TextBox1_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Right
+                TextBox2.Focus()
+        End Select
+    End Sub
+
+
+    Private Sub TextBox2_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox2.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Left
+                TextBox1.Focus()
+            Case Keys.Right
+                TextBox3.Focus()
+        End Select
+    End Sub
+
+    Private Sub TextBox3_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TextBox3.KeyDown
+        Select Case e.KeyCode
+            Case Keys.Left
+                TextBox2.Focus()
+        End Select
+    End Sub
+
+    Private Sub Button2_Click(sender As Object, e As System.EventArgs) Handles Button2.Click
+        TextBox1.Text = ""
+        TextBox2.Text = ""
+        TextBox3.Text = ""
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As System.EventArgs) Handles Button3.Click
+        ' An empty first box does nothing and shows no message.
+        If TextBox1.Text <> "" Then
+            ' Each range runs from x01 to x10, and the next two boxes get the start plus 1 and
+            ' plus 2, so 110 gives 111 and 112.
+            If Integer.Parse(TextBox1.Text) >= 101 And Integer.Parse(TextBox1.Text) <= 110 Then
+                TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
+                TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
+            ElseIf Integer.Parse(TextBox1.Text) >= 201 And Integer.Parse(TextBox1.Text) <= 210 Then
+                TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
+                TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
+            ElseIf Integer.Parse(TextBox1.Text) >= 301 And Integer.Parse(TextBox1.Text) <= 310 Then
+                TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
+                TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
+            ElseIf Integer.Parse(TextBox1.Text) >= 401 And Integer.Parse(TextBox1.Text) <= 410 Then
+                TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
+                TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
+            ElseIf Integer.Parse(TextBox1.Text) >= 501 And Integer.Parse(TextBox1.Text) <= 510 Then
+                TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
+                TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
+            ElseIf Integer.Parse(TextBox1.Text) >= 601 And Integer.Parse(TextBox1.Text) <= 610 Then
+                TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
+                TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
+            Else
+                ' Out of range, only the first box is emptied and refocused; the other two keep
+                ' their last values.
+                MessageBox.Show("問1のテキストボックスに" & vbCr & "101～10,201～10,301～10,401～10,501～510," & vbCr & "601～610の数字を入力して下さい。")
+                TextBox1.Text = ""
+                TextBox1.Focus()
+            End If
+        End If
+    End Sub
+End Class
