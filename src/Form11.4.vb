@@ -372,54 +372,6 @@ Partial Public Class Form11
         Return Ten
     End Function
 
-    ''' <summary>
-    ''' Intersection of the line through points 1 and 2 with the line through points 3 and 4, in
-    ''' Ten(1), Ten(2).
-    ''' </summary>
-    Function Kouten(ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer, ByVal x3 As Integer, ByVal y3 As Integer, ByVal x4 As Integer, ByVal y4 As Integer) As Integer()
-
-        Dim x5, y5 As Integer
-        Dim Ten(2) As Integer
-
-        Dim B, A As Integer
-
-
-        Dim sen As Boolean = False
-
-        If sen = True Then
-            'x=にする  可能性→ y=にする
-
-            B = (y2 - y1) * (x4 - x3) - (y4 - y3) * (x2 - x1)
-            A = (x2 - x1) * (x4 - x3) * (y3 - y1) + (y2 - y1) * (x4 - x3) * x1 - (y4 - y3) * (x2 - x1) * x3
-
-            x5 = A / B
-
-            If x1 <> x2 Then
-                y5 = ((y2 - y1) * (x5 - x1) / (x2 - x1)) + y1
-            Else
-                y5 = ((y4 - y3) * (x5 - x3) / (x4 - x3)) + y3
-            End If
-        Else
-            'y=にすることもできる可能性  のうち最良の方法
-
-            Dim b2, a2 As Integer
-
-            ' Parallel lines make b2 zero, and the infinite or NaN quotient cannot be stored in
-            ' x5. The three-factor Integer products can overflow for large coordinates.
-            b2 = (y2 - y1) * (x4 - x3) - (y4 - y3) * (x2 - x1)
-            a2 = (y3 - y2) * (x2 - x1) * (x4 - x3) + x2 * (y2 - y1) * (x4 - x3) - x3 * (y4 - y3) * (x2 - x1)
-            x5 = a2 / b2
-
-            a2 = (x2 - x1) * (y4 - y3) - (x4 - x3) * (y2 - y1)
-            b2 = (x3 - x2) * (y2 - y1) * (y4 - y3) + y2 * (x2 - x1) * (y4 - y3) - y3 * (x4 - x3) * (y2 - y1)
-            y5 = b2 / a2
-        End If
-
-        Ten(1) = x5
-        Ten(2) = y5
-        Return Ten
-
-    End Function
 
     ''' <summary>
     ''' Random triangle on a 10-pixel grid, coordinates 0–490. The third point is (y3, x3), returned

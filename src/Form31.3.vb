@@ -18,29 +18,29 @@ Partial Public Class Form31
         w2 = 0
         Dim shita As Boolean
         For a3 = 1 To st.Length
-            If Left(st, 1) = "Þ" Then
+            If Strings.Left(st, 1) = "Þ" Then
                 shita = True
-            ElseIf Left(st, 1) = "Ý" Then
+            ElseIf Strings.Left(st, 1) = "Ý" Then
                 shita = False
-            ElseIf Left(st, 1) >= "a" And Left(st, a3) < "{" Then
+            ElseIf Strings.Left(st, 1) >= "a" And Strings.Left(st, a3) < "{" Then
                 ' Lower-case letters use fntcc, 4 px higher than the other text. m and w advance
                 ' 22 px and the other letters 15 px.
-                g3.DrawString(Left(st, 1), fntcc, Brushes.Black, xx + lu, yy - 6 + 2)
-                If Left(st, 1) = "m" Or Left(st, 1) = "w" Then
+                g3.DrawString(Strings.Left(st, 1), fntcc, Brushes.Black, xx + lu, yy - 6 + 2)
+                If Strings.Left(st, 1) = "m" Or Strings.Left(st, 1) = "w" Then
                     lu = lu + 22
                 Else
                     lu = lu + 15
                 End If
                 w2 = w2 + 1
                 '-2
-            ElseIf Left(st, 1) = "$" Then
+            ElseIf Strings.Left(st, 1) = "$" Then
                 ' The For count is fixed from the starting length, so every span marker puts back
                 ' as many spaces as it consumes. Each iteration then still has a character for the
                 ' Remove at the end of the loop. The closing marker stays first and is dropped
                 ' there. A missing closing marker gives -1 here, which Left rejects.
                 st = st.Remove(0, 1) + "   " '[5]をとり
                 i = st.IndexOf("$")
-                a = Left(st, i)
+                a = Strings.Left(st, i)
                 s = ""
                 For sp = 0 To a.Length + 2 - 1
                     s = s + " "
@@ -51,15 +51,15 @@ Partial Public Class Form31
                 lu = lu + a.Length * 32
                 w2 = w2 + a.Length
                 '-3^
-            ElseIf Left(st, 1) = "~" Then
+            ElseIf Strings.Left(st, 1) = "~" Then
                 g3.DrawString("3", fntt, Brushes.Black, xx + lu + 3, yy)
                 lu = lu + 12
                 w2 = w2 + 1
-            ElseIf Left(st, 1) = "¡" Then
+            ElseIf Strings.Left(st, 1) = "¡" Then
                 g3.DrawString("4", fntt, Brushes.Black, xx + lu + 3, yy)
                 lu = lu + 12
                 w2 = w2 + 1
-            ElseIf Left(st, 1) = "Í" Then
+            ElseIf Strings.Left(st, 1) = "Í" Then
                 ' The stencil is cleared to white before each bracket, so the previous glyph does
                 ' not show. Drawing it at 50 by 200 stretches it to twice its height for a tall
                 ' bracket.
@@ -68,28 +68,28 @@ Partial Public Class Form31
                 g3.DrawImage(bm2, xx + lu + 5, yy - 12, 50, 200)
                 lu = lu + 14 - 3
                 w2 = w2 + 1
-            ElseIf Left(st, 1) = "Ì" Then
+            ElseIf Strings.Left(st, 1) = "Ì" Then
                 g2.FillRectangle(Brushes.White, 0, 0, 50, 100)
                 g2.DrawString(")", fnt, Brushes.Black, -4, 0)
                 g3.DrawImage(bm2, xx + lu + 3, yy - 12, 50, 200)
                 lu = lu + 14 - 5 + 3
                 w2 = w2 + 1
-            ElseIf Left(st, 1) = "Ú" Then
+            ElseIf Strings.Left(st, 1) = "Ú" Then
                 g2.FillRectangle(Brushes.White, 0, 0, 50, 100)
                 g2.DrawString("{", fnt, Brushes.Black, -7, 0)
                 g3.DrawImage(bm2, xx + lu + 5, yy - 12, 50, 200)
                 lu = lu + 14 - 3
                 w2 = w2 + 1
-            ElseIf Left(st, 1) = "Ù" Then
+            ElseIf Strings.Left(st, 1) = "Ù" Then
                 g2.FillRectangle(Brushes.White, 0, 0, 50, 100)
                 g2.DrawString("}", fnt, Brushes.Black, -4, 0)
                 g3.DrawImage(bm2, xx + lu + 3, yy - 12, 50, 200)
                 lu = lu + 14 - 5 + 3
                 w2 = w2 + 1
-            ElseIf Left(st, 1) = "&" Then
+            ElseIf Strings.Left(st, 1) = "&" Then
                 st = st.Remove(0, 1) + "   " 'ル
                 i = st.IndexOf("&") 'ト
-                a = Left(st, i)
+                a = Strings.Left(st, i)
                 s = ""
                 For sp = 0 To a.Length + 2 - 1
                     s = s + " "
@@ -102,24 +102,24 @@ Partial Public Class Form31
                 lu = lu + 22
                 st2 = lu
                 For c = 1 To a.Length
-                    If Left(a, 1) >= "a" And Left(a, a3) < "{" Then
-                        g3.DrawString(Left(a, 1), fntcc, Brushes.Black, xx + lu, yy - 6 + 2)
+                    If Strings.Left(a, 1) >= "a" And Strings.Left(a, a3) < "{" Then
+                        g3.DrawString(Strings.Left(a, 1), fntcc, Brushes.Black, xx + lu, yy - 6 + 2)
                         '---------------------------------------
-                        If Left(a, 1) = "m" Or Left(a, 1) = "w" Then
+                        If Strings.Left(a, 1) = "m" Or Strings.Left(a, 1) = "w" Then
                             lu = lu + 22
                         Else
                             lu = lu + 15
                         End If
                         w2 = w2 + 1
                         '--------------------------------------
-                    ElseIf Left(a, 1) = "^" Then
+                    ElseIf Strings.Left(a, 1) = "^" Then
                         g3.DrawString("2", fntt, Brushes.Black, xx + lu + 3, yy)
                         lu = lu + 12
                         w2 = w2 + 1
                     Else
-                        g3.DrawString(Left(a, 1), fnt, Brushes.Black, xx + lu, yy)
+                        g3.DrawString(Strings.Left(a, 1), fnt, Brushes.Black, xx + lu, yy)
                         '----------------------------------------
-                        If Left(a, 1) >= "(" And Left(a, a3) < ":" Then
+                        If Strings.Left(a, 1) >= "(" And Strings.Left(a, a3) < ":" Then
                             lu = lu + 14
                             w2 = w2 + 1
                         Else
@@ -131,10 +131,10 @@ Partial Public Class Form31
                 Next
                 g3.DrawLine(pen1b, xx + st2, yy + 1, xx + lu, yy + 1)
                 '----------------------@
-            ElseIf Left(st, 1) = "@" Then
+            ElseIf Strings.Left(st, 1) = "@" Then
                 st = st.Remove(0, 1) + "   " 'ル
                 i = st.IndexOf("@") 'ト
-                a = Left(st, i)
+                a = Strings.Left(st, i)
                 s = ""
                 For sp = 0 To a.Length + 2 - 1
                     s = s + " "
@@ -143,10 +143,10 @@ Partial Public Class Form31
                 g3.DrawString(a, fnt, Brushes.Black, xx + lu + 3, yy)
                 lu = lu + a.Length * 16
                 w2 = w2 + a.Length
-            ElseIf Left(st, 1) = "¢" Then
+            ElseIf Strings.Left(st, 1) = "¢" Then
                 st = st.Remove(0, 1) + "   " 'ル
                 i = st.IndexOf("¢") 'ト
-                a = Left(st, i)
+                a = Strings.Left(st, i)
                 s = ""
                 For sp = 0 To a.Length + 2 - 1
                     s = s + " "
@@ -157,37 +157,37 @@ Partial Public Class Form31
                 w2 = w2 + a.Length
                 ' This is the upper half of a 24 by 10 ellipse, sweeping 170 degrees from 185.
                 g3.DrawArc(pen1b, lu - a.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
-            ElseIf Left(st, 1) = "Æ" Then
+            ElseIf Strings.Left(st, 1) = "Æ" Then
                 ' The + and - are stacked 10 px apart to form one combined sign.
                 g3.DrawString("+", fnt, Brushes.Black, xx + lu + 3, yy - 2)
                 g3.DrawString("-", fnt, Brushes.Black, xx + lu + 3, yy + 8)
                 lu = lu + 17
                 w2 = w2 + 1
-            ElseIf Left(st, 1) = "^" Then
+            ElseIf Strings.Left(st, 1) = "^" Then
                 g3.DrawString("2", fntt, Brushes.Black, xx + lu + 3, yy)
                 lu = lu + 12
                 w2 = w2 + 1
-            ElseIf Left(st, 1) = "Ò" Then
+            ElseIf Strings.Left(st, 1) = "Ò" Then
                 ' Ò and Ó raise the small 2 or 3 by 12 px, unlike ^, ~ and ¡, which sit on the
                 ' baseline.
                 g3.DrawString("2", fntt, Brushes.Black, xx + lu + 3, yy - 12)
                 lu = lu + 12
                 w2 = w2 + 1
-            ElseIf Left(st, 1) = "Ó" Then
+            ElseIf Strings.Left(st, 1) = "Ó" Then
                 g3.DrawString("3", fntt, Brushes.Black, xx + lu + 3, yy - 12)
                 lu = lu + 12
                 w2 = w2 + 1
-            ElseIf Left(st, 1) = "#" Then 'かっこつく場合
+            ElseIf Strings.Left(st, 1) = "#" Then 'かっこつく場合
                 ' The fraction is written as #numerator/denominator#. b is drawn above the bar and
                 ' a below it.
                 st = st.Remove(0, 1) + "  " 'ル　　/
                 i = st.IndexOf("/") '　ト
-                b = Left(st, i)
+                b = Strings.Left(st, i)
                 ' This padding only keeps enough characters for the remaining iterations. Trailing
                 ' spaces draw nothing but still advance lu.
                 st = st.Remove(0, i + 1) + "                                       　  "
                 i = st.IndexOf("#")
-                a = Left(st, i)
+                a = Strings.Left(st, i)
                 st = st.Remove(0, i) + "                                    　 "
                 lu = lu + 2
                 ' A zero numerator is drawn as a plain 0 with no bar. A denominator of 1 puts the
@@ -356,14 +356,14 @@ Partial Public Class Form31
                     End If
                 End If
             Else
-                g3.DrawString(Left(st, 1), fnt, Brushes.Black, xx + lu, yy)
+                g3.DrawString(Strings.Left(st, 1), fnt, Brushes.Black, xx + lu, yy)
                 ' When LenB agrees with Length the character is counted as one unit and 14 px.
                 ' Otherwise it counts two units and 28 px, except ° at 12 px.
-                If Left(st, 1).Length = LenB(Left(st, 1)) Then
+                If Strings.Left(st, 1).Length = LenB(Strings.Left(st, 1)) Then
                     lu = lu + 14
                     w2 = w2 + 1
                 Else
-                    If Left(st, 1) = "°" Then
+                    If Strings.Left(st, 1) = "°" Then
                         lu = lu + 12
                     Else
                         lu = lu + 28

@@ -173,6 +173,34 @@ Partial Public Class Form31
         InitializeComponent()
     End Sub
 
+    ''' <summary>
+    ''' Clears both pictures and entries 1-20 of the arrays and hides this form's ヒント buttons, as
+    ''' every monN does first.
+    ''' </summary>
+    Public Sub Syoki()
+        g.FillRectangle(Brushes.White, 0, 0, PictureBox1.Width, PictureBox1.Height)
+        PictureBox1.Image = img
+        g3.FillRectangle(Brushes.White, 0, 0, PictureBox3.Width, PictureBox3.Height)
+        PictureBox3.Image = img3
+        For i As Integer = 1 To 20
+            monst(i) = ""
+            mkota(i) = ""
+            stkota(i) = ""
+            itist(i) = 0
+            miti(i) = 0
+        Next
+        Button9.Hide()
+        Button17.Hide()
+        Button18.Hide()
+    End Sub
+
+    ''' <summary>
+    ''' SenNum22 of Form11, drawn on pg since this form's figure is pic.
+    ''' </summary>
+    Function SenNum(ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer, ByVal x3 As Integer, ByVal y3 As Integer, ByVal us As String, ByVal st As String, ByVal fs As String, ByVal size As Integer, ByVal bai As Integer, ByVal write As Boolean) As Integer
+        Return Kyoutsu.SenNum(pg, x1, y1, x2, y2, x3, y3, us, st, fs, size, bai, write)
+    End Function
+
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

@@ -1,0 +1,10 @@
+''' <summary>
+''' The question sheet of Form41's 3題印刷.
+''' </summary>
+Public Class Form42
+    Inherits Sheet
+
+    Private Sub Form42_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Compose(Form41, False, Form41.RadioButton1.Checked, Form41.RadioButton39.Checked)
+    End Sub
+End Class
