@@ -1,0 +1,6 @@
+''' <summary>
+''' Hint window 直角三角形の合同条件: a fixed reference sheet whose labels are all set in the designer.
+''' </summary>
+Public Class Form107
+
+End Class
