@@ -157,6 +157,8 @@ Partial Public Class Form81
                     mkota(idx) = Form11.mkota(idx)
                 Next idx
                 pic = Form11.pic
+                img4 = Form11.img4
+                img5 = Form11.img5
             Case "109"
                 Form11.mon9()
                 For idx = 1 To 20
@@ -730,7 +732,7 @@ Partial Public Class Form81
                 img4 = Form51.img4
                 img5 = Form51.img5
             Case "601"
-                Form31.mon1()
+                Form61.mon1()
                 For idx = 1 To 20
                     monst(idx) = Form61.monst(idx)
                     stkota(idx) = Form61.stkota(idx)
@@ -1013,6 +1015,8 @@ Partial Public Class Form81
                     mkota(idx) = Form11.mkota(idx)
                 Next idx
                 pic = Form11.pic
+                img4 = Form11.img4
+                img5 = Form11.img5
             Case "109"
                 Form11.mon9()
                 For idx = 1 To 20
@@ -1582,7 +1586,7 @@ Partial Public Class Form81
                 img4 = Form51.img4
                 img5 = Form51.img5
             Case "601"
-                Form31.mon1()
+                Form61.mon1()
                 For idx = 1 To 20
                     monst(idx) = Form61.monst(idx)
                     stkota(idx) = Form61.stkota(idx)
@@ -1860,6 +1864,8 @@ Partial Public Class Form81
                     mkota(idx) = Form11.mkota(idx)
                 Next idx
                 pic = Form11.pic
+                img4 = Form11.img4
+                img5 = Form11.img5
             Case "109"
                 Form11.mon9()
                 For idx = 1 To 20
@@ -2429,7 +2435,7 @@ Partial Public Class Form81
                 img4 = Form51.img4
                 img5 = Form51.img5
             Case "601"
-                Form31.mon1()
+                Form61.mon1()
                 For idx = 1 To 20
                     monst(idx) = Form61.monst(idx)
                     stkota(idx) = Form61.stkota(idx)

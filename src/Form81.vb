@@ -11,6 +11,61 @@ Partial Public Class Form81
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
 
+    ''' <summary>
+    ''' Each Graphics is bound to the bitmap declared just before it. pic, img4 and img5 are
+    ''' pointed at the chosen set form's bitmaps by Button1; the section copies g4can1-3, g4kan1-3
+    ''' and img51-53 are what the sheets Form82 and Form83 read.
+    ''' </summary>
+    Public pic As New Bitmap(600, 600)
+    Dim pg As Graphics = Graphics.FromImage(pic)
+    Public img4 As New Bitmap(600, 600)
+    Dim g4 As Graphics = Graphics.FromImage(img4)
+    Public img5 As New Bitmap(1300, 600)
+    Dim g5 As Graphics = Graphics.FromImage(img5)
+    Public g4can1 As New Bitmap(600, 600)
+    Dim g4c1 As Graphics = Graphics.FromImage(g4can1)
+    Public g4can2 As New Bitmap(600, 600)
+    Dim g4c2 As Graphics = Graphics.FromImage(g4can2)
+    Public g4can3 As New Bitmap(600, 600)
+    Dim g4c3 As Graphics = Graphics.FromImage(g4can3)
+    Public g4kan1 As New Bitmap(600, 600)
+    Dim g4k1 As Graphics = Graphics.FromImage(g4kan1)
+    Public g4kan2 As New Bitmap(600, 600)
+    Dim g4k2 As Graphics = Graphics.FromImage(g4kan2)
+    Public g4kan3 As New Bitmap(600, 600)
+    Dim g4k3 As Graphics = Graphics.FromImage(g4kan3)
+    Public img51 As New Bitmap(1300, 600)
+    Dim g51 As Graphics = Graphics.FromImage(img51)
+    Public img52 As New Bitmap(1300, 600)
+    Dim g52 As Graphics = Graphics.FromImage(img52)
+    Public img53 As New Bitmap(1300, 600)
+    Dim g53 As Graphics = Graphics.FromImage(img53)
+
+    Public moniti(100) As Integer
+    Public monkotas(100) As String
+    Public mondai(100) As String
+    Public monstkota(100) As String
+    Public mkota(20) As String
+    Public monst(20) As String
+    Public stkota(20) As String
+    Public miti(20) As Integer
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
     '記入禁止半角数字のみ
     Private Sub TextBox_KeyPress(
             sender As Object,
