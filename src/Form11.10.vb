@@ -5,6 +5,14 @@ Partial Public Class Form11
     Dim g4 As Graphics
 
     ''' <summary>
+    ''' Kyoutsu.SenNum drawn on g4. us True turns each label to read left to right ("auto"), as mon6
+    ''' needs for the sides of its pentagon; False keeps the order of the two points.
+    ''' </summary>
+    Function SenNum4(ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer, ByVal x3 As Integer, ByVal y3 As Integer, ByVal us As Boolean, ByVal st As String, ByVal fs As String, ByVal size As Integer, ByVal bai As Integer, ByVal write As Boolean) As Integer
+        Return Kyoutsu.SenNum(g4, x1, y1, x2, y2, x3, y3, If(us, "auto", "true"), st, fs, size, bai, write)
+    End Function
+
+    ''' <summary>
     ''' Builds exercise 6. It draws pentagon ABCDE on g4 and its congruent copy FGHIJ with pg,
     ''' writes the question text into mon and stkota and the answers into mkota, then composes both
     ''' figures with g and shows img.

@@ -1,6 +1,7 @@
 Partial Public Class Form11
     Inherits System.Windows.Forms.Form
 
+    Public g4can1, g4can2, g4can3, g4kan1, g4kan2, g4kan3, img51, img52, img53 As Bitmap
     Dim g4c1 As Graphics
     Dim g4c2 As Graphics
     Dim g4c3 As Graphics
@@ -316,7 +317,7 @@ Partial Public Class Form11
 
     End Sub
 
-    Private Sub Form71_Closed(sender As Object, e As EventArgs)
+    Private Sub Form71_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         Form12.Close()
         Form13.Close()
         Form15.Close()

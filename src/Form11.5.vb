@@ -595,4 +595,14 @@ Partial Public Class Form11
 
         Return img22
     End Function
+
+    ''' <summary>
+    ''' Sankaku2W without the turn (an = 0): the triangle centred in img2, with its vertex letters,
+    ''' the angles h1 to h3 and the side lengths nh1 to nh3 in cm; kai False mirrors it top to
+    ''' bottom. Returns img2.
+    ''' </summary>
+    Public Function SankakuW(ByVal xx1 As Integer, ByVal yy1 As Integer, ByVal xx2 As Integer, ByVal yy2 As Integer, ByVal xx3 As Integer, ByVal yy3 As Integer, ByVal st1 As String, ByVal st2 As String, ByVal st3 As String, ByVal h1 As Integer, ByVal h2 As Integer, ByVal h3 As Integer, ByVal bai As Integer, ByVal nh1 As Integer, ByVal nh2 As Integer, ByVal nh3 As Integer, ByVal kai As Boolean) As Image
+        g2.DrawImage(Sankaku2W(xx1, yy1, xx2, yy2, xx3, yy3, st1, st2, st3, h1, h2, h3, bai, nh1, nh2, nh3, 1, 0, kai), 0, 0)
+        Return img2
+    End Function
 End Class

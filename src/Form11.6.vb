@@ -127,6 +127,27 @@ Partial Public Class Form11
     End Function
 
     ''' <summary>
+    ''' The numbers SankakuW prints for the triangle, in the order Sankaku2WToData takes them: 1-3
+    ''' the sides from the first vertex to the second, the first to the third and the second to
+    ''' the third in cm (pixels / bai, rounded as SenNum22 rounds them), 4-6 the angles at the
+    ''' first, second and third vertex (the third is 180 minus the other two, as Sankaku2W has it).
+    ''' </summary>
+    Public Function SankakuWData(ByVal x1 As Integer, ByVal y1 As Integer, ByVal x2 As Integer, ByVal y2 As Integer, ByVal x3 As Integer, ByVal y3 As Integer, ByVal bai As Integer) As Integer()
+        Dim d(6) As Integer
+        Dim ren As Integer
+        ren = Math.Sqrt((x2 - x1) ^ 2 + (y2 - y1) ^ 2)
+        d(1) = Math.Round(ren / bai)
+        ren = Math.Sqrt((x3 - x1) ^ 2 + (y3 - y1) ^ 2)
+        d(2) = Math.Round(ren / bai)
+        ren = Math.Sqrt((x3 - x2) ^ 2 + (y3 - y2) ^ 2)
+        d(3) = Math.Round(ren / bai)
+        d(4) = Kakudeg22(x3, y3, x1, y1, x2, y2, 1, "", 24, False)
+        d(5) = Kakudeg22(x1, y1, x2, y2, x3, y3, 1, "", 24, False)
+        d(6) = 180 - d(4) - d(5)
+        Return d
+    End Function
+
+    ''' <summary>
     ''' Blanks both pictures, empties the text arrays and hides every answer button. mon1 calls this
     ''' first and then shows only Button9.
     ''' </summary>

@@ -1,5 +1,9 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form11
     Inherits System.Windows.Forms.Form
+
+    'Windows フォーム デザイナーで必要です。
+    Private components As System.ComponentModel.IContainer
 
     Friend WithEvents Button22 As Button
     Friend WithEvents Button23 As Button
@@ -8,6 +12,60 @@ Partial Public Class Form11
     Dim g, g3 As System.Drawing.Graphics
 
     Dim fntc As Font
+
+    ''' <summary>
+    ''' The pieces declare the bitmaps, Graphics, fonts, pens and arrays without creating them, so
+    ''' they are made here, each bitmap before its Graphics, before InitializeComponent.
+    ''' </summary>
+    Public Sub New()
+        img = New Bitmap(1300, 600)
+        g = Graphics.FromImage(img)
+        img2 = New Bitmap(600, 600)
+        g2 = Graphics.FromImage(img2)
+        img22 = New Bitmap(600, 600)
+        g22 = Graphics.FromImage(img22)
+        img3 = New Bitmap(1090, 140)
+        g3 = Graphics.FromImage(img3)
+        img4 = New Bitmap(600, 600)
+        g4 = Graphics.FromImage(img4)
+        img5 = New Bitmap(1300, 600)
+        g5 = Graphics.FromImage(img5)
+        pic = New Bitmap(600, 600)
+        pg = Graphics.FromImage(pic)
+        g4can1 = New Bitmap(600, 600)
+        g4c1 = Graphics.FromImage(g4can1)
+        g4can2 = New Bitmap(600, 600)
+        g4c2 = Graphics.FromImage(g4can2)
+        g4can3 = New Bitmap(600, 600)
+        g4c3 = Graphics.FromImage(g4can3)
+        g4kan1 = New Bitmap(600, 600)
+        g4k1 = Graphics.FromImage(g4kan1)
+        g4kan2 = New Bitmap(600, 600)
+        g4k2 = Graphics.FromImage(g4kan2)
+        g4kan3 = New Bitmap(600, 600)
+        g4k3 = Graphics.FromImage(g4kan3)
+        img51 = New Bitmap(1300, 600)
+        g51 = Graphics.FromImage(img51)
+        img52 = New Bitmap(1300, 600)
+        g52 = Graphics.FromImage(img52)
+        img53 = New Bitmap(1300, 600)
+        g53 = Graphics.FromImage(img53)
+        fntc = New Font("Times New Roman", 26)
+        fnt = New Font("ＭＳ 明朝", 20)
+        fntcc = New Font("Times New Roman", 22, FontStyle.Italic)
+        fntt = New Font("ＭＳ Ｐゴシック", 12)
+        fnt1 = New Font("ＭＳ Ｐゴシック", 20)
+        fnte = New Font("Times New Roman", 32, FontStyle.Italic)
+        pen1b = New Pen(Color.Black, 1)
+        pen2b = New Pen(Color.Black, 2)
+        pen3b = New Pen(Color.Black, 3)
+        pen4b = New Pen(Color.Black, 4)
+        rnd = New Random()
+        ReDim monst(20), stkota(20), mkota(20), itist(20), miti(20)
+        ReDim mondai(60), monstkota(60), monkotas(60), moniti(60)
+        InitializeComponent()
+    End Sub
+
     ''' <summary>
     ''' Counts Shift_JIS bytes, so full-width characters count 2 and ASCII 1; "あa" gives 3.
     ''' </summary>
@@ -64,4 +122,15 @@ Partial Public Class Form11
         g.DrawImage(canvas, xx - 10, yy - 13, 30, bai)
     End Sub
 
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
 End Class
