@@ -428,7 +428,7 @@ Partial Public Class Form11
 
         End Select
         htmlString(5) = "　右図の△ABCと合同な三角形を合同の記号≡を使って表し，その合同条件を答えなさい。"
-        ' stkota(1) is not set here, while monst(1) receives htmlString(1) in the loop below.
+        stkota(1) = htmlString(1)
         stkota(2) = htmlString(2)
         stkota(3) = htmlString(3)
         stkota(4) = htmlString(4)

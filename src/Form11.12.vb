@@ -1166,6 +1166,7 @@ Partial Public Class Form11
         ' Only element 1 of the local array is filled, and gyou2 is given it directly before the
         ' copy into Me.monst.
         monst(1) = "　合同な三角形を合同の記号≡を使って表し，合同条件を答えなさい。"
+        stkota(1) = monst(1)
         gyou2(0, 0, "問", 5)
         gyou2(20, 0, monst(1), 14)
 

@@ -512,10 +512,9 @@ Partial Public Class Form11
         stkota(1) = "　下図はl//mの2直線に，直線" + aczt(1) + aczt(4) + "と" + aczt(2) + aczt(3) _
         + "が交わり，直線" + aczt(1) + aczt(4) + "と" + aczt(2) + aczt(3) + "の交点を点" + aczt(5) + "とする。" _
         + mm1 + "であるとき，" + mm2 + "を証明しなさい。"
-        ' mon(20) repeats mon(1), so the fill-in heading also lands in monst(20).
         mon(20) = "　下図はl//mの2直線に，直線" + aczt(1) + aczt(4) + "と" + aczt(2) + aczt(3) _
             + "が交わり，直線" + aczt(1) + aczt(4) + "と" + aczt(2) + aczt(3) + "の交点を点" + aczt(5) + "とする。" _
-            + mm1 + "であるとき，" + mm2 + "を証明したものが下の文である。(　　)に適語を入れなさい。"
+            + mm1 + "であるとき，" + mm2 + "を証明しなさい。"
 
         mon(2) = "△" + aczt(1) + aczt(2) + aczt(5) + "と( 1 )で，"
         mon(3) = "  仮定から，( 2 )・・・・①"

@@ -424,17 +424,6 @@ Partial Public Class Form11
         gyou2(60, 420, monsta(10), 44)
         gyou2(60, 460, monsta(11), 44)
 
-        mkota(1) = "△" & tensuu(4) & tensuu(3) & tensuu(5)
-        mkota(2) = tensuu(1) & tensuu(2) & "=" & tensuu(4) & tensuu(3)
-        mkota(3) = "錯角"
-        mkota(4) = "∠" & tensuu(4) & tensuu(3) & tensuu(5)
-        mkota(5) = "∠" & tensuu(2) & tensuu(1) & tensuu(5)
-        mkota(6) = "1組の辺とその両端の角"
-        mkota(7) = "△" & tensuu(4) & tensuu(3) & tensuu(5)
-        mkota(8) = "対応する辺"
-        mkota(9) = tensuu(4) & tensuu(5)
-        mkota(10) = tensuu(1) & tensuu(5) & "=" & tensuu(5) & tensuu(4)
-
         itist(1) = 0
         itist(2) = 250
         itist(3) = 500

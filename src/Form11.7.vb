@@ -209,8 +209,8 @@ Partial Public Class Form11
                 mon(3) = "　" + (180 - kakd).ToString + "°の角と∠yの対頂角との位置関係を何というか答えなさい。"
                 stkota(2) = "　" + (180 - kakd).ToString + "°の角と∠yとの位置関係を何というか答えなさい。"
                 stkota(3) = "　" + (180 - kakd).ToString + "°の角と∠yの対頂角との位置関係を何というか答えなさい。"
-                mkota(1) = "錯角"
-                mkota(2) = "同位角"
+                mkota(1) = "同位角"
+                mkota(2) = "錯角"
         End Select
         PictureBox1.Image = img
         mkota(3) = kax1.ToString + "°"
