@@ -36,6 +36,8 @@ Public Module Kyoutsu
         Dim p4(2) As System.Drawing.PointF
         Dim x4A, y4A, x5A, x6A, y5A, y6A As Single
 
+        ' With "auto" the endpoints run left to right, so ka stays within −90°..90° and the
+        ' rotated label is not upside down.
         Select Case us
             Case "true"
             Case "false"
@@ -72,6 +74,8 @@ Public Module Kyoutsu
 
 
                 f5 = f1
+                ' Math.Round rounds halves to even: ren = 125 with bai = 50 gives 2.5 and shows 2,
+                ' while 175 shows 4.
                 ren12 = Math.Round(ren / bai)
 
                 st = ren12.ToString & "cm"
@@ -110,9 +114,16 @@ Public Module Kyoutsu
         b = Math.Sqrt((x3 - ten1x) * (x3 - ten1x) + (y3 - ten1y) * (y3 - ten1y))
 
 
+        ' a and b measure (x3, y3) against points ren01 off the midpoint on each side. The brace
+        ' goes on the side farther from (x3, y3).
         If a > b Then
             For t = 300 To 1500
+                ' t counts tenths of a degree, so 300–1500 is 30°–150°. There cos is ±√3/2, so the
+                ' 2/√3 factor puts the ends exactly ren01 either side of the midpoint. sin is 1/2
+                ' there, so y5 is 0 at the ends and reaches ax = 30 pixels at t = 900.
                 x5(t) = Math.Round(ren01 * Math.Cos((t / 1800) * Math.PI) * 2 / Math.Sqrt(3))
+                ' ren01 cancels here, but a segment of length 0 or 1 rounds ren01 to 0, and the
+                ' NaN quotient cannot be stored in an Integer (OverflowException).
                 y5(t) = Math.Round(ren01 * Math.Sin((t / 1800) * Math.PI) * 2 * ax / ren01 - ax)
 
                 x6(t) = Math.Round(x5(t) * Math.Cos((ka * 10 / 1800) * Math.PI) - y5(t) * Math.Sin((ka * 10 / 1800) * Math.PI) + x7)
@@ -123,11 +134,14 @@ Public Module Kyoutsu
                 End If
             Next
 
+            ' The apex at 90° anchors the label.
             x4 = x6(900)
             y4 = y6(900)
             a = Math.Sqrt((x3 - x4) * (x3 - x4) + (y3 - y4) * (y3 - y4))
 
         Else
+            ' Mirror of the other branch: from 210° to 330° sin lies between −1/2 and −1, so y5
+            ' runs from 0 to −30 and the brace bulges the other way.
             For t = 2100 To 3300
                 x5(t) = Math.Round(ren01 * Math.Cos((t / 1800) * Math.PI) * 2 / Math.Sqrt(3))
                 y5(t) = Math.Round(ren01 * Math.Sin((t / 1800) * Math.PI) * 2 * ax / ren01 + ax)
@@ -144,10 +158,12 @@ Public Module Kyoutsu
 
         End If
 
+        '右に行ってるver
 
 
         ShapeRot_Bit = New Bitmap(1, 1)
 
+        ' The 1×1 bitmap only supplies a Graphics for measuring.
         ShapeRot_gr = Graphics.FromImage(ShapeRot_Bit)
 
         BackHaba = ShapeRot_gr.MeasureString(st, f5).Width
@@ -158,6 +174,7 @@ Public Module Kyoutsu
 
         hh = Graphics.FromImage(p)
 
+        ' The white fill blanks out the brace under the text.
         hh.FillRectangle(Brushes.White, 0, 0, p.Width, p.Height)
 
 
@@ -179,6 +196,9 @@ Public Module Kyoutsu
         ya = ya - y4
 
 
+        ' DrawImage maps the bitmap onto its upper-left, upper-right and lower-left corners, so
+        ' these points rotate it by ka. Subtracting (xa, ya), the offset from the apex to the
+        ' rotated centre, centres the label on the apex.
         p4(0) = New PointF(x4A - xa, y4A - ya)
         p4(1) = New PointF(x5A - xa, y5A - ya)
         p4(2) = New PointF(x6A - xa, y6A - ya)
@@ -199,6 +219,7 @@ Public Module Kyoutsu
         f2.Dispose()
         f3.Dispose()
 
+        ' The pixel length is returned even when write is False, so a call can just measure.
         SenNum = ren
 
     End Function

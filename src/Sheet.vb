@@ -50,7 +50,7 @@ Public Class Sheet
         For s As Integer = 1 To 3
             Dim o As Integer = 20 * (s - 1), y0 As Integer = 645 * (s - 1)
             ' The first line spans the page unless img5 fills its right side.
-            Dim w1 As Integer = If(m(o + 14) = 1, m(o + 20), 45)
+            Dim w1 As Integer = If(m(o + 14) = 1, m(o + 20), 46)
             gy.Gyou2(0, y0, "問", 5)
             If nasi And Not kotae And t(o + 20) <> "" Then
                 gy.Gyou2(20, y0 + m(o + 1), t(o + 20), w1)
