@@ -251,4 +251,80 @@ Public Module Kyoutsu
         Return Ten
 
     End Function
+
+    ''' <summary>
+    ''' A labelled polygon on gr: the closed outline through p in a 2 px pen, and the i-th letter of
+    ''' na set outside vertex i, away from the centre of the vertices.
+    ''' </summary>
+    Public Sub Zukei(ByVal gr As Graphics, ByVal p As PointF(), ByVal na As String, ByVal fn As Font)
+        Dim cx, cy As Single
+        For Each q As PointF In p
+            cx += q.X / p.Length
+            cy += q.Y / p.Length
+        Next
+        Using pen As New Pen(Color.Black, 2)
+            gr.DrawPolygon(pen, p)
+        End Using
+        For i As Integer = 0 To p.Length - 1
+            Dim d As Single = Math.Sqrt((p(i).X - cx) ^ 2 + (p(i).Y - cy) ^ 2)
+            Moji(gr, na(i), fn, p(i).X + (p(i).X - cx) / d * 24, p(i).Y + (p(i).Y - cy) / d * 24)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' st centred on (x, y).
+    ''' </summary>
+    Public Sub Moji(ByVal gr As Graphics, ByVal st As String, ByVal fn As Font, ByVal x As Single, ByVal y As Single)
+        Dim s As SizeF = gr.MeasureString(st, fn)
+        gr.DrawString(st, fn, Brushes.Black, x - s.Width / 2, y - s.Height / 2)
+    End Sub
+
+    ''' <summary>
+    ''' The angle at v between the rays to p1 and p2 (the smaller side): an arc of radius r (none if
+    ''' r is 0), and st on the bisector just beyond it, far enough out that the label clears both
+    ''' rays.
+    ''' </summary>
+    Public Sub Kakudo(ByVal gr As Graphics, ByVal v As PointF, ByVal p1 As PointF, ByVal p2 As PointF, ByVal r As Single, ByVal st As String, ByVal fn As Font)
+        Dim a1 As Double = Math.Atan2(p1.Y - v.Y, p1.X - v.X) * 180 / Math.PI
+        Dim sw As Double = Math.Atan2(p2.Y - v.Y, p2.X - v.X) * 180 / Math.PI - a1
+        If sw > 180 Then sw -= 360
+        If sw < -180 Then sw += 360
+        If r > 0 Then
+            Using pen As New Pen(Color.Black, 2)
+                gr.DrawArc(pen, v.X - r, v.Y - r, 2 * r, 2 * r, CSng(a1), CSng(sw))
+            End Using
+        End If
+        If st = "" Then Return
+        Dim s As SizeF = gr.MeasureString(st, fn)
+        Dim h As Double = Math.Sqrt(s.Width ^ 2 + s.Height ^ 2) / 2
+        Dim d As Double = Math.Max(r + h, h / Math.Sin(Math.Abs(sw) / 360 * Math.PI)) + 2
+        Dim b As Double = (a1 + sw / 2) * Math.PI / 180
+        Moji(gr, st, fn, v.X + d * Math.Cos(b), v.Y + d * Math.Sin(b))
+    End Sub
+
+    ''' <summary>
+    ''' A right-angle mark at v between the rays to p1 and p2.
+    ''' </summary>
+    Public Sub Tyokkaku(ByVal gr As Graphics, ByVal v As PointF, ByVal p1 As PointF, ByVal p2 As PointF)
+        Dim l1 As Single = Math.Sqrt((p1.X - v.X) ^ 2 + (p1.Y - v.Y) ^ 2) / 16
+        Dim l2 As Single = Math.Sqrt((p2.X - v.X) ^ 2 + (p2.Y - v.Y) ^ 2) / 16
+        Dim u1 As New PointF((p1.X - v.X) / l1, (p1.Y - v.Y) / l1)
+        Dim u2 As New PointF((p2.X - v.X) / l2, (p2.Y - v.Y) / l2)
+        gr.DrawLines(Pens.Black, {New PointF(v.X + u1.X, v.Y + u1.Y), New PointF(v.X + u1.X + u2.X, v.Y + u1.Y + u2.Y), New PointF(v.X + u2.X, v.Y + u2.Y)})
+    End Sub
+
+    ''' <summary>
+    ''' n tick marks across the middle of segment p1-p2: segments marked with as many ticks are equal.
+    ''' </summary>
+    Public Sub Touhen(ByVal gr As Graphics, ByVal p1 As PointF, ByVal p2 As PointF, ByVal n As Integer)
+        Dim l As Single = Math.Sqrt((p2.X - p1.X) ^ 2 + (p2.Y - p1.Y) ^ 2)
+        Dim ux As Single = (p2.X - p1.X) / l, uy As Single = (p2.Y - p1.Y) / l
+        Using pen As New Pen(Color.Black, 2)
+            For k As Integer = 0 To n - 1
+                Dim t As Single = (k - (n - 1) / 2) * 6
+                Dim cx As Single = (p1.X + p2.X) / 2 + ux * t, cy As Single = (p1.Y + p2.Y) / 2 + uy * t
+                gr.DrawLine(pen, cx - uy * 9, cy + ux * 9, cx + uy * 9, cy - ux * 9)
+            Next
+        End Using
+    End Sub
 End Module
