@@ -378,7 +378,7 @@ Partial Public Class Form31
         dai(4) = "　　∠OAB=∠OCD・・・・①"
         dai(5) = "　( 5 )は等しいから，( 6 )・・・・・②"
         dai(6) = "　平行四辺形の( 7 )はそれぞれの中点で交わるから"
-        dai(7) = "　　( 8 )・・・・・・(3)"
+        dai(7) = "　　( 8 )・・・・・・③"
         dai(8) = "①,②,③より，( 9 )がそれぞれ等しいから"
         dai(9) = "　( 10 )"
         stkota(2) = "△AOBと△CODで，"
@@ -386,7 +386,7 @@ Partial Public Class Form31
         stkota(4) = "　　∠OAB=∠OCD・・・・①"
         stkota(5) = "　対頂角は等しいから，∠AOB=∠COD・・・・・②"
         stkota(6) = "　平行四辺形の対角線はそれぞれの中点で交わるから"
-        stkota(7) = "　　AO=CO・・・・・・(3)"
+        stkota(7) = "　　AO=CO・・・・・・③"
         stkota(8) = "①,②,③より，１組の辺とその両端の角がそれぞれ等しいから"
         stkota(9) = "　△AOB≡△COD"
 

@@ -76,7 +76,7 @@ Partial Public Class Form41
         m(4) = "　　∠OAD=∠OCB・・・・①"
         m(5) = "　( 5 )は等しいから，( 6 )・・・・・②"
         m(6) = "　平行四辺形の( 7 )はそれぞれの中点で交わるから"
-        m(7) = "　　( 8 )・・・・・・(3)"
+        m(7) = "　　( 8 )・・・・・・③"
         m(8) = "①,②,③より，( 9 )がそれぞれ等しいから"
         m(9) = "　( 10 )"
         stkota(2) = "△AODと△COBで，"
@@ -84,7 +84,7 @@ Partial Public Class Form41
         stkota(4) = "　　∠OAD=∠OCB・・・・①"
         stkota(5) = "　対頂角は等しいから，∠AOD=∠COB・・・・・②"
         stkota(6) = "　平行四辺形の対角線はそれぞれの中点で交わるから"
-        stkota(7) = "　　AO=CO・・・・・・(3)"
+        stkota(7) = "　　AO=CO・・・・・・③"
         stkota(8) = "①,②,③より，１組の辺とその両端の角がそれぞれ等しいから"
         stkota(9) = "　△AOD≡△COB"
 
@@ -386,7 +386,7 @@ Partial Public Class Form41
         stkota(7) = "対頂角は等しいから"
         stkota(8) = "　∠EOD=∠FOB・・・・③"
         stkota(9) = "①,②,③より，１組の辺とその両端の角がそれぞれ等しいから"
-        stkota(10) = "　△OED≡△OFC"
+        stkota(10) = "　△OED≡△OFB"
         mkota(1) = "△OFB"
         mkota(2) = "中点"
         mkota(3) = "OD=OB"
@@ -397,7 +397,7 @@ Partial Public Class Form41
         mkota(8) = "対頂角"
         mkota(9) = "∠EOD=∠FOB"
         mkota(10) = "１組の辺とその両端の角"
-        mkota(11) = "△OED≡△OFC"
+        mkota(11) = "△OED≡△OFB"
 
         g.DrawImage(pic, 830, 50, 500, 500)
         PictureBox1.Image = img

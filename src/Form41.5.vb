@@ -74,7 +74,7 @@ Partial Public Class Form41
 
         stkota(2) = "△EBOと△FDOで，"
         stkota(3) = "点Oが対角線BDの中点より"
-        stkota(4) = "　OB=OD)・・・・①"
+        stkota(4) = "　OB=OD・・・・①"
         stkota(5) = "AB//DCより，錯角は等しいから"
         stkota(6) = "　∠EBO=∠FDO・・・・②"
         stkota(7) = "対頂角は等しいから"
@@ -477,7 +477,7 @@ Partial Public Class Form41
         stkota(1) = "　下の文は，$□$ABCDに対角線BDにBE=DFとなるようにとるとき，四角形AECFは平行四辺形になることを証明したものである。(　　)に適語を入れなさい。"
         mojst(2) = "対角線ACをひき，BDとの交点を点Oとすると，"
         mojst(3) = "$□$ABCDより，( 1 )はそれぞれの( 2 )で交わるから，"
-        mojst(4) = "　0A=( 3 )・・・・①"
+        mojst(4) = "　OA=( 3 )・・・・①"
         mojst(5) = "　OB=( 4 )・・・・②"
         mojst(6) = "仮定より，( 5 )・・・・③"
         mojst(7) = "②,③より，OE=OB-BE=OD-( 6 )=( 7 )・・・④"
@@ -487,7 +487,7 @@ Partial Public Class Form41
 
         stkota(2) = "対角線ACをひき，BDとの交点を点Oとすると，"
         stkota(3) = "$□$ABCDより，対角線はそれぞれの中点で交わるから，"
-        stkota(4) = "　0A=OC・・・・①"
+        stkota(4) = "　OA=OC・・・・①"
         stkota(5) = "　OB=OD・・・・②"
         stkota(6) = "仮定より，BE=DF・・・・③"
         stkota(7) = "②,③より，OE=OB-BE=OD-DF=OF・・・④"

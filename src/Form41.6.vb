@@ -97,7 +97,7 @@ Partial Public Class Form41
 
         kw(2) = "対角線BDをひき，ACとの交点を点Oとすると，"
         kw(3) = "$□$ABCDより，( 1 )はそれぞれの( 2 )で交わるから，"
-        kw(4) = "　0A=( 3 )・・・・①"
+        kw(4) = "　OA=( 3 )・・・・①"
         kw(5) = "　OB=( 4 )・・・・②"
         kw(6) = "仮定より，( 5 )・・・・③"
         kw(7) = "②,③より，OE=OA-AE=OC-( 6 )=( 7 )・・・④"
@@ -107,7 +107,7 @@ Partial Public Class Form41
 
         stkota(2) = "対角線BDをひき，ACとの交点を点Oとすると，"
         stkota(3) = "$□$ABCDより，対角線はそれぞれの中点で交わるから，"
-        stkota(4) = "　0A=OC・・・・①"
+        stkota(4) = "　OA=OC・・・・①"
         stkota(5) = "　OB=OD・・・・②"
         stkota(6) = "仮定より，AE=CF・・・・③"
         stkota(7) = "②,③より，OE=OA-AE=OC-CF=OF・・・④"
@@ -291,7 +291,7 @@ Partial Public Class Form41
 
         kw(2) = "対角線BDとACとの交点を点Oとすると，"
         kw(3) = "$□$ABCDより，( 1 )はそれぞれの( 2 )で交わるから，"
-        kw(4) = "　0A=( 3 )・・・・①"
+        kw(4) = "　OA=( 3 )・・・・①"
         kw(5) = "　OB=( 4 )・・・・②"
         kw(6) = "　OE=OA-AE=OC-( 5 )=( 6 )・・・③"
         kw(7) = "　OG=OB-BG=OD-DH=( 7 )・・・④"
@@ -302,7 +302,7 @@ Partial Public Class Form41
 
         stkota(2) = "対角線BDとACとの交点を点Oとすると，"
         stkota(3) = "$□$ABCDより，対角線はそれぞれの中点で交わるから，"
-        stkota(4) = "　0A=OC・・・・①"
+        stkota(4) = "　OA=OC・・・・①"
         stkota(5) = "　OB=OD・・・・②"
         stkota(6) = "　OE=OA-AE=OC-CF=OF・・・③"
         stkota(7) = "　OG=OB-BG=OD-DH=OH・・・④"
@@ -643,7 +643,7 @@ Partial Public Class Form41
 
 
         stkota(2) = "△AEDと△CFBで，"
-        stkota(3) = "仮定より，AD=CF・・・・①"
+        stkota(3) = "仮定より，AE=CF・・・・①"
         stkota(4) = "AD//BCより，錯角は等しいから"
         stkota(5) = "　∠EAD=∠FCB・・・・②"
         stkota(6) = "平行四辺形の対辺は等しいから"

@@ -349,7 +349,7 @@ Partial Class Form61
         Me.GroupBox4.Size = New System.Drawing.Size(405, 41)
         Me.GroupBox4.TabIndex = 515
         Me.GroupBox4.TabStop = False
-        Me.GroupBox4.Text = "問題3"
+        Me.GroupBox4.Text = "問題2"
         '
         'RadioButton26
         '
