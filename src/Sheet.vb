@@ -51,6 +51,8 @@ Public Class Sheet
             Dim o As Integer = 20 * (s - 1), y0 As Integer = 645 * (s - 1)
             ' The first line spans the page unless img5 fills its right side.
             Dim w1 As Integer = If(m(o + 14) = 1, m(o + 20), 45)
+            ' The answers go under the lowest text line (a line is 40 high), and no higher than 560.
+            Dim yl As Integer = 524
             gy.Gyou2(0, y0, "問", 5)
             If nasi And Not kotae And t(o + 20) <> "" Then
                 gy.Gyou2(20, y0 + m(o + 1), t(o + 20), w1)
@@ -59,6 +61,7 @@ Public Class Sheet
             For k As Integer = 1 To 13
                 Dim v As Integer = m(o + k)
                 If t(o + k) = "" Then Continue For
+                yl = Math.Max(yl, If(v >= 2000, v - 2000, v))
                 If k = 1 Then
                     gy.Gyou2(20, y0 + v, t(o + k), w1)
                 ElseIf v >= 2000 Then
@@ -75,7 +78,7 @@ Public Class Sheet
                 For k As Integer = 1 To 20
                     If a(o + k) <> "" Then st &= "(" & k.ToString & ") " & a(o + k) & "　"
                 Next
-                gy.Gyou2(20, y0 + 560, st, 46)
+                gy.Gyou2(20, y0 + yl + 36, st, 46)
             End If
         Next
         PictureBox1.Image = page
