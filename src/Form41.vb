@@ -186,4 +186,24 @@ Partial Public Class Form41
         InitializeComponent()
     End Sub
 
+    ''' <summary>
+    ''' Clears both pictures and entries 1-20 of the arrays and hides this form's ヒント buttons, as
+    ''' every monN does first.
+    ''' </summary>
+    Public Sub Syoki()
+        g.FillRectangle(Brushes.White, 0, 0, PictureBox1.Width, PictureBox1.Height)
+        PictureBox1.Image = img
+        g3.FillRectangle(Brushes.White, 0, 0, PictureBox3.Width, PictureBox3.Height)
+        PictureBox3.Image = img3
+        For i As Integer = 1 To 20
+            monst(i) = ""
+            mkota(i) = ""
+            stkota(i) = ""
+            itist(i) = 0
+            miti(i) = 0
+        Next
+        Button9.Hide()
+        Button17.Hide()
+    End Sub
+
 End Class
