@@ -514,6 +514,7 @@ Partial Public Class Form31
 
 
         miti(16) = 3
+        miti(20) = 44
         PictureBox1.Image = img
     End Sub
 
