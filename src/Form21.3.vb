@@ -1,11 +1,11 @@
 Partial Public Class Form21
-    Inherits System.Windows.Forms.Form
+    Inherits Kumi
 
     ''' <summary>
     ''' Rhombus ABCD with diagonal BD, AB = k cm and ∠BAD = c° (50-80 or 100-130, even): its
     ''' definition, the perimeter 4k, ∠x = ∠ABD = (180 - c) / 2 (AB = AD) and ∠y = ∠BCD = c.
     ''' </summary>
-    Public Sub mon1()
+    Public Overrides Sub mon1()
         Syoki()
         Button9.Show()
         Dim mon(20) As String
@@ -36,7 +36,7 @@ Partial Public Class Form21
     ''' Rhombus ABCD with its diagonals meeting at O, ∠OAB = b° (25-40) and OA = k cm: ∠x =
     ''' ∠AOB = 90°, ∠y = ∠ABO = 90 - b, ∠ABC = 180 - 2b (AC halves ∠A, AD//BC) and AC = 2k.
     ''' </summary>
-    Public Sub mon2()
+    Public Overrides Sub mon2()
         Syoki()
         Button17.Show()
         Dim mon(20) As String
@@ -67,7 +67,7 @@ Partial Public Class Form21
     ''' BD = 2k, OB = k (the diagonals are equal and halve each other), ∠x = ∠OCB = a (OB = OC) and
     ''' ∠y = ∠AOB = 2a (the exterior angle of △OBC).
     ''' </summary>
-    Public Sub mon3()
+    Public Overrides Sub mon3()
         Syoki()
         Button18.Show()
         Dim mon(20) As String
@@ -97,7 +97,7 @@ Partial Public Class Form21
     ''' meets BD, AC = 2k cm: BD = 2k, ∠AOB = 90°, ∠x = ∠BAE = 90 - d and ∠y = ∠AFB = 45 + d
     ''' (∠ABD = 45°).
     ''' </summary>
-    Public Sub mon4()
+    Public Overrides Sub mon4()
         Syoki()
         Button19.Show()
         Dim mon(20) As String
@@ -133,7 +133,7 @@ Partial Public Class Form21
     ''' which of the three a random figure is, told by its marks: equal sides by ticks, right angles
     ''' by their marks.
     ''' </summary>
-    Public Sub mon5()
+    Public Overrides Sub mon5()
         Syoki()
         Button9.Show()
         Dim mon(20) As String
@@ -166,7 +166,7 @@ Partial Public Class Form21
     ''' Conditions (Form71 items 24-26 and their converses): four of eleven conditions, at random,
     ''' that make parallelogram ABCD a rhombus, a rectangle or a square.
     ''' </summary>
-    Public Sub mon6()
+    Public Overrides Sub mon6()
         Syoki()
         Button21.Show()
         Dim mon(20) As String

@@ -1,11 +1,11 @@
 Partial Public Class Form21
-    Inherits System.Windows.Forms.Form
+    Inherits Kumi
 
     ''' <summary>
     ''' Proof that the diagonals of a rhombus are perpendicular (Form71 item 24): △ABO≡△ADO by
     ''' three sides, so ∠AOB = ∠AOD, and they make 180°.
     ''' </summary>
-    Public Sub mon7()
+    Public Overrides Sub mon7()
         Syoki()
         Button9.Show()
         Dim mon(20) As String
@@ -34,7 +34,7 @@ Partial Public Class Form21
     ''' Proof that the diagonals of a rectangle are equal (Form71 item 25): △ABC≡△DCB by two sides
     ''' and the angle between.
     ''' </summary>
-    Public Sub mon8()
+    Public Overrides Sub mon8()
         Syoki()
         Button9.Show()
         Dim mon(20) As String
@@ -63,7 +63,7 @@ Partial Public Class Form21
     ''' Proof that a parallelogram whose diagonals are perpendicular is a rhombus: △ABO≡△ADO by two
     ''' sides and the angle between, so AB = AD, and with the opposite sides all four are equal.
     ''' </summary>
-    Public Sub mon9()
+    Public Overrides Sub mon9()
         Syoki()
         Button9.Show()
         Dim mon(20) As String
@@ -92,7 +92,7 @@ Partial Public Class Form21
     ''' Proof that a parallelogram whose diagonals are equal is a rectangle: △ABC≡△DCB by three
     ''' sides, so ∠ABC = ∠DCB, and as they make 180° (AB//DC) both are 90°.
     ''' </summary>
-    Public Sub mon10()
+    Public Overrides Sub mon10()
         Syoki()
         Button9.Show()
         Dim mon(20) As String
@@ -121,7 +121,7 @@ Partial Public Class Form21
     ''' Rhombus ABCD with E, F on diagonal AC, AE = CF: EBFD is a parallelogram as its diagonals
     ''' halve each other (Form71 item 22), and a rhombus as they are perpendicular (item 24).
     ''' </summary>
-    Public Sub mon11()
+    Public Overrides Sub mon11()
         Syoki()
         Button20.Show()
         Dim mon(20) As String
@@ -158,7 +158,7 @@ Partial Public Class Form21
     ''' Square ABCD with E on BC and F on CD, BE = CF: △ABE≡△BCF by two sides and the angle
     ''' between, so AE = BF, or in the other version ∠BAE = ∠CBF.
     ''' </summary>
-    Public Sub mon12()
+    Public Overrides Sub mon12()
         Syoki()
         Button9.Show()
         Dim mon(20) As String

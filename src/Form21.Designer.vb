@@ -1,5 +1,5 @@
 Partial Class Form21
-    Inherits System.Windows.Forms.Form
+    Inherits Kumi
 
     'メモ: 以下のプロシージャは Windows フォーム デザイナーで必要です。
     'Windows フォーム デザイナーを使用して変更できます。  
