@@ -469,7 +469,7 @@ Partial Public Class Form31
     ''' </summary>
     Private Sub Form71_Closed(sender As Object, e As EventArgs) Handles Me.Closed
 
-        Form108.Close()
+        Form109.Close()
 
 
         Form103.Close()

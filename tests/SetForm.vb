@@ -48,10 +48,17 @@ Friend Module SetForm
     End Sub
 
     ''' <summary>
-    ''' Clicks the picker's tile n, as the mouse does.
+    ''' Raises c's Click as the mouse does, also where PerformClick does nothing (a picture, a hidden
+    ''' button).
+    ''' </summary>
+    Sub RaiseClick(c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the picker's tile n.
     ''' </summary>
     Sub ClickTile(picker As Form, n As Integer)
-        Dim p = picker.Controls.Find("PictureBox" & n, True)(0)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p, {EventArgs.Empty})
+        RaiseClick(picker.Controls.Find("PictureBox" & n, True)(0))
     End Sub
 End Module
