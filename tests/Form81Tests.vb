@@ -1,13 +1,103 @@
 Public Class Form81Tests
     <Fact>
-    Public Sub PrintRunsTheThreeCodesIntoSectionsAndOpensTheSheets()
+    Public Sub PrintRunsTheThreeCodesIntoSectionsAndOpensBothSheets()
+        Dim f = 合同.My.MyProject.Forms
+        f.Form81.Show()
+        f.Form81.TextBox1.Text = "105"
+        f.Form81.TextBox2.Text = "305"
+        f.Form81.TextBox3.Text = "612"
+        f.Form81.Button1.PerformClick()
+        Dim sets = {f.Form11, f.Form31, f.Form61}
+        For s = 0 To 2
+            For k = 1 To 20
+                Assert.Equal(sets(s).monst(k), f.Form81.mondai(20 * s + k))
+                Assert.Equal(sets(s).mkota(k), f.Form81.monkotas(20 * s + k))
+                Assert.Equal(sets(s).miti(k), f.Form81.moniti(20 * s + k))
+            Next
+        Next
+        Assert.True(f.Form82.Visible And f.Form83.Visible)
+        ' The answer sheet prints section 3's answers at its foot.
+        Assert.True(Inked(f.Form83.page, 0, 1900, 600, 35))
+        Assert.False(Inked(f.Form82.page, 0, 1900, 600, 35))
+        f.Form81.Close()
+    End Sub
+
+    ''' <summary>
+    ''' 601 runs set 6's first exercise, and 108, which draws only on img5, brings its picture along.
+    ''' </summary>
+    <Fact>
+    Public Sub EachCodeRunsItsOwnExerciseWithItsPictures()
+        Dim f = 合同.My.MyProject.Forms
+        f.Form81.Show()
+        f.Form81.TextBox1.Text = "601"
+        f.Form81.TextBox2.Text = "108"
+        f.Form81.TextBox3.Text = "101"
+        f.Form81.Button1.PerformClick()
+        Assert.NotEqual("", f.Form81.mondai(1))
+        Assert.Equal(f.Form61.monst(1), f.Form81.mondai(1))
+        Assert.Equal(1, f.Form81.moniti(34))
+        Assert.True(Inked(f.Form81.img52, 400, 0, 900, 600))
+        f.Form81.Close()
+    End Sub
+
+    <Fact>
+    Public Sub RenbanFillsTheNextTwoCodesAndClearEmptiesTheBoxes()
         Dim f = 合同.My.MyProject.Forms.Form81
         f.Show()
-        f.TextBox1.Text = "105"
-        f.TextBox2.Text = "305"
-        f.TextBox3.Text = "612"
-        f.Button1.PerformClick()
-        合同.My.MyProject.Forms.Form82.page.Save("/tmp/t81/f82.png")
-        合同.My.MyProject.Forms.Form83.page.Save("/tmp/t81/f83.png")
+        f.TextBox1.Text = "410"
+        f.Button3.PerformClick()
+        Assert.Equal({"410", "411", "412"}, {f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text})
+        f.Button2.PerformClick()
+        Assert.Equal({"", "", ""}, {f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text})
+        f.Close()
+    End Sub
+
+    ''' <summary>
+    ''' An empty or out-of-range code shows the code's message and stops before any sheet opens; an
+    ''' out-of-range one is cleared.
+    ''' </summary>
+    <Fact>
+    Public Sub BadCodesShowTheMessageAndStop()
+        Dim f = 合同.My.MyProject.Forms
+        f.Form81.Show()
+        f.Form81.TextBox1.Text = ""
+        Assert.Equal(1, Answering(Sub() f.Form81.Button1.PerformClick()))
+        f.Form81.TextBox1.Text = "213"
+        Assert.Equal(1, Answering(Sub() f.Form81.Button1.PerformClick()))
+        Assert.Equal("", f.Form81.TextBox1.Text)
+        f.Form81.TextBox1.Text = "611"
+        Assert.Equal(1, Answering(Sub() f.Form81.Button3.PerformClick()))
+        Assert.Equal("", f.Form81.TextBox1.Text)
+        Assert.False(Application.OpenForms.Cast(Of Form)().Any(Function(x) x.Name = "Form82"))
+        f.Form81.Close()
+    End Sub
+
+    <Fact>
+    Public Sub SavedSetAppearsInBothListsAndLoadsBack()
+        Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(dir)
+        Dim cwd = Environment.CurrentDirectory
+        Environment.CurrentDirectory = dir
+        Try
+            Dim f = 合同.My.MyProject.Forms.Form81
+            f.Show()
+            f.TextBox1.Text = "201"
+            f.TextBox2.Text = "502"
+            f.TextBox3.Text = "303"
+            f.ComboBox37.Text = "kumi"
+            ' The first save makes the folder .\data\2GS\ and says so.
+            Assert.Equal(1, Answering(Sub() f.Button8.PerformClick()))
+            GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ComboBox38, {New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0)})
+            Assert.Contains("kumi", f.ComboBox37.Items.Cast(Of String)())
+            Assert.Contains("kumi", f.ComboBox38.Items.Cast(Of String)())
+            f.Button2.PerformClick()
+            f.ComboBox38.Text = "kumi"
+            f.Button9.PerformClick()
+            Assert.Equal({"201", "502", "303"}, {f.TextBox1.Text, f.TextBox2.Text, f.TextBox3.Text})
+            f.Close()
+        Finally
+            Environment.CurrentDirectory = cwd
+            IO.Directory.Delete(dir, True)
+        End Try
     End Sub
 End Class
