@@ -3,7 +3,6 @@ Partial Public Class Form21
     Inherits Kumi
 
     Friend WithEvents Button9 As Button
-    Friend WithEvents Button16 As Button
     Friend WithEvents Button17 As Button
     Friend WithEvents Button18 As Button
     Friend WithEvents Button19 As Button

@@ -1,7 +1,8 @@
 ''' <summary>
 ''' What the problem sets Form21 and Form51 share: the bitmaps and arrays of the set conventions,
 ''' the buttons 問1..問C running mon1..mon12, 答え, and the layout of an exercise with its answers.
-''' Each form's designer creates the controls declared here; Syoki hides its buttons titled ヒント.
+''' The controls declared here are made by New; each form's designer adds its own ヒント buttons,
+''' which Syoki hides.
 ''' </summary>
 Public MustInherit Class Kumi
     Inherits System.Windows.Forms.Form
@@ -22,6 +23,7 @@ Public MustInherit Class Kumi
     Friend WithEvents Button13 As Button
     Friend WithEvents Button14 As Button
     Friend WithEvents Button15 As Button
+    Friend WithEvents Button16 As Button
     Friend WithEvents PictureBox1 As PictureBox
     Friend WithEvents PictureBox3 As PictureBox
 
@@ -53,6 +55,34 @@ Public MustInherit Class Kumi
     Public stkota(20) As String
     Public itist(20) As Integer
     Public miti(20) As Integer
+
+    ''' <summary>
+    ''' Lays out the controls both forms have where Form31's designer puts them: 問1..問C, 答え,
+    ''' 表示, PictureBox1 (the exercise) and PictureBox3 (the answers).
+    ''' </summary>
+    Public Sub New()
+        Button1 = Botan("問1", 7, 6, 34) : Button2 = Botan("問2", 47, 6, 34) : Button3 = Botan("問3", 87, 6, 34)
+        Button6 = Botan("問4", 7, 39, 34) : Button5 = Botan("問5", 47, 39, 34) : Button4 = Botan("問6", 87, 39, 34)
+        Button12 = Botan("問7", 7, 71, 34) : Button11 = Botan("問8", 47, 71, 34) : Button10 = Botan("問9", 87, 71, 34)
+        Button15 = Botan("問A", 7, 103, 34) : Button14 = Botan("問B", 47, 103, 34) : Button13 = Botan("問C", 87, 103, 34)
+        Button7 = Botan("答え", 1237, 163, 86)
+        Button16 = Botan("表示", 1283, 133, 39)
+        PictureBox3 = New PictureBox With {.Location = New Point(133, 8), .Size = New Size(1090, 140)}
+        PictureBox1 = New PictureBox With {.BackColor = Color.White, .Location = New Point(15, 199), .Size = New Size(1300, 600)}
+        Controls.Add(PictureBox3)
+        Controls.Add(PictureBox1)
+        ClientSize = New Size(1341, 805)
+    End Sub
+
+    ''' <summary>
+    ''' A button titled st at (x, y), w wide, on the form. The ヒント buttons all take the place
+    ''' left of 表示.
+    ''' </summary>
+    Protected Function Botan(ByVal st As String, Optional ByVal x As Integer = 1238, Optional ByVal y As Integer = 133, Optional ByVal w As Integer = 39) As Button
+        Dim b As New Button With {.Text = st, .Location = New Point(x, y), .Size = New Size(w, 26), .UseVisualStyleBackColor = True}
+        Controls.Add(b)
+        Return b
+    End Function
 
     Public MustOverride Sub mon1()
     Public MustOverride Sub mon2()
