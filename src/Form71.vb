@@ -521,7 +521,7 @@ Public Class Form71
         kd(0) = 0
 
         ' Draws candidates until x reaches 33. A value is stored only when it matches none of
-        ' kd(1) to kd(x), so kd(1) to kd(32) ends as an ordering of 1 to 32 with no repeats.
+        ' kd(0) to kd(x - 1), so kd(1) to kd(32) ends as an ordering of 1 to 32 with no repeats.
         Do
             '已往の数値チェック
             Dim h0 As Integer = 0
@@ -529,11 +529,10 @@ Public Class Form71
             '未使用ナンバー決定
             m = rnd.Next(1, 33)
             Do
-                h0 += 1
                 If kd(h0) = m Then
                     k += 1
                 End If
-
+                h0 += 1
             Loop Until h0 = x
             If k = 0 Then
                 '値代入
@@ -634,7 +633,7 @@ Public Class Form71
 
                 If (.Image IsNot Nothing) Then
                     ' True keeps the image on the clipboard after the application exits.
-                    Clipboard.SetDataObject(.Image, True)
+                    Clipboard.SetDataObject(New DataObject(.Image), True)
                 End If
             End With
             MessageBox.Show("クリックボードにコピーしました。")

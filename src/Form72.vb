@@ -437,14 +437,14 @@ Public Class Form72
         RichTextBox2.Text = ""
         For i = 1 To 16
             If i < 10 Then
-                RichTextBox2.Text = RichTextBox2.Text & "  " & i.ToString & ". " & stkota(kd(i)) & vbCr
+                RichTextBox2.Text = RichTextBox2.Text & "  " & i.ToString & ". " & stkota(kd(i)) & vbLf
             Else
-                RichTextBox2.Text = RichTextBox2.Text & i.ToString & ". " & stkota(kd(i)) & vbCr
+                RichTextBox2.Text = RichTextBox2.Text & i.ToString & ". " & stkota(kd(i)) & vbLf
             End If
         Next
         RichTextBox3.Text = ""
         For i = 17 To 32
-            RichTextBox3.Text = RichTextBox3.Text & i.ToString & ". " & stkota(kd(i)) & vbCr
+            RichTextBox3.Text = RichTextBox3.Text & i.ToString & ". " & stkota(kd(i)) & vbLf
         Next
     End Sub
 End Class

@@ -1,11 +1,97 @@
 Public Class Form71Tests
+    ''' <summary>
+    ''' Runs click while a timer presses the accept button (OK, Yes) of each modal dialog this thread
+    ''' opens; after 15 s it cancels them instead, so a test never hangs on a dialog.
+    ''' </summary>
+    Private Shared Sub Answering(click As Action)
+        Dim t As New Timer With {.Interval = 300}
+        Dim ticks = 0
+        AddHandler t.Tick, Sub()
+                               ticks += 1
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso Not x.InvokeRequired).ToArray()
+                                   If ticks > 50 OrElse d.AcceptButton Is Nothing Then d.DialogResult = DialogResult.Cancel Else d.AcceptButton.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            click()
+        Finally
+            t.Stop()
+        End Try
+    End Sub
+
+    ''' <summary>Runs click with its dialogs answered and returns the new PDF the stand-in printer writes.</summary>
+    Private Shared Function PrintedPdf(click As Action) As String
+        Dim dir = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Dim pdfs = Function() If(IO.Directory.Exists(dir), IO.Directory.GetFiles(dir, "*.pdf"), {})
+        Dim before = pdfs()
+        Answering(click)
+        For i = 1 To 100
+            Dim pdf = pdfs().Except(before).FirstOrDefault()
+            If pdf IsNot Nothing Then Return pdf
+            Threading.Thread.Sleep(300)
+        Next
+        Return Nothing
+    End Function
+
     <Fact>
-    Public Sub LoadShufflesAll32Theorems()
+    Public Sub ShufflesAll32TheoremsWithTheirAnswers()
         Dim f = 合同.My.MyProject.Forms.Form71
         f.Show()
-        Dim order = f.kd.Skip(1).Take(32).OrderBy(Function(n) n).ToArray()
-        Assert.Equal(Enumerable.Range(1, 32).ToArray(), order)
+        Dim allOf32 = Sub() Assert.Equal(Enumerable.Range(1, 32), f.kd.Skip(1).Take(32).OrderBy(Function(n) n))
+        allOf32()
         Assert.NotNull(f.PictureBox1.Image)
+        Dim first = f.kd.Take(33).ToArray()
+        f.Button1.PerformClick()
+        Assert.NotEqual(first, f.kd.Take(33).ToArray())
+        allOf32()
+        f.Button3.PerformClick()
+        Dim a = 合同.My.MyProject.Forms.Form72
+        Dim lines = a.RichTextBox2.Lines.Concat(a.RichTextBox3.Lines).Where(Function(l) l <> "").Select(Function(l) l.Trim())
+        Assert.Equal(Enumerable.Range(1, 32).Select(Function(i) i & ". " & f.stkota(f.kd(i))), lines)
+        a.Close()
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ReshufflesAlwaysEnd()
+        ' A reshuffle that never ends would hang the test, so 100 of them run on a thread of their own.
+        Dim run As New Threading.Thread(Sub()
+                                            Dim f = 合同.My.MyProject.Forms.Form71
+                                            f.Show()
+                                            For i = 1 To 100
+                                                f.Button1.PerformClick()
+                                            Next
+                                            f.Close()
+                                        End Sub) With {.IsBackground = True}
+        run.Start()
+        Assert.True(run.Join(30000))
+    End Sub
+
+    <Fact>
+    Public Sub ClickOnTheSheetCopiesItsImage()
+        Dim f = 合同.My.MyProject.Forms.Form71
+        f.Show()
+        Dim raise = GetType(Control).GetMethod("OnMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Answering(Sub() raise.Invoke(f.PictureBox1, {New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0)}))
+        Dim copied As Bitmap = Clipboard.GetDataObject().GetData(GetType(Bitmap))
+        Assert.NotNull(copied)
+        Assert.Equal(f.PictureBox1.Image.Size, copied.Size)
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub PrintsTheSheetAndTheAnswerList()
+        Dim f = 合同.My.MyProject.Forms.Form71
+        f.Show()
+        Assert.NotNull(PrintedPdf(Sub() f.Button2.PerformClick()))
+        ' libgdiplus crashes when it finalizes the sheet's Graphics after its printed bitmap (seen as
+        ' the test domain unloads); the program never frees either, so the test keeps it unfinalized.
+        GC.SuppressFinalize(GetType(Form71).GetField("g", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+        f.Button3.PerformClick()
+        Application.DoEvents()
+        Assert.NotNull(PrintedPdf(Sub() 合同.My.MyProject.Forms.Form72.Button1.PerformClick()))
+        合同.My.MyProject.Forms.Form72.Close()
         f.Close()
     End Sub
 End Class
