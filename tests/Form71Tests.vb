@@ -1,39 +1,4 @@
 Public Class Form71Tests
-    ''' <summary>
-    ''' Runs click while a timer presses the accept button (OK, Yes) of each modal dialog this thread
-    ''' opens; after 15 s it cancels them instead, so a test never hangs on a dialog.
-    ''' </summary>
-    Private Shared Sub Answering(click As Action)
-        Dim t As New Timer With {.Interval = 300}
-        Dim ticks = 0
-        AddHandler t.Tick, Sub()
-                               ticks += 1
-                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso Not x.InvokeRequired).ToArray()
-                                   If ticks > 50 OrElse d.AcceptButton Is Nothing Then d.DialogResult = DialogResult.Cancel Else d.AcceptButton.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            click()
-        Finally
-            t.Stop()
-        End Try
-    End Sub
-
-    ''' <summary>Runs click with its dialogs answered and returns the new PDF the stand-in printer writes.</summary>
-    Private Shared Function PrintedPdf(click As Action) As String
-        Dim dir = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Dim pdfs = Function() If(IO.Directory.Exists(dir), IO.Directory.GetFiles(dir, "*.pdf"), {})
-        Dim before = pdfs()
-        Answering(click)
-        For i = 1 To 100
-            Dim pdf = pdfs().Except(before).FirstOrDefault()
-            If pdf IsNot Nothing Then Return pdf
-            Threading.Thread.Sleep(300)
-        Next
-        Return Nothing
-    End Function
-
     <Fact>
     Public Sub ShufflesAll32TheoremsWithTheirAnswers()
         Dim f = 合同.My.MyProject.Forms.Form71
