@@ -13,15 +13,19 @@ Partial Public Class Form81
 
     ''' <summary>
     ''' Each Graphics is bound to the bitmap declared just before it. pic, img4 and img5 are
-    ''' pointed at the chosen set form's bitmaps by Button1; the section copies g4can1-3, g4kan1-3
-    ''' and img51-53 are what the sheets Form82 and Form83 read.
+    ''' pointed at the chosen set form's bitmaps by Button1, so pic0, img40 and img50 keep the
+    ''' bitmaps that pg, g4 and g5 draw on; the section copies g4can1-3, g4kan1-3 and img51-53 are
+    ''' what the sheets Form82 and Form83 read.
     ''' </summary>
-    Public pic As New Bitmap(600, 600)
-    Dim pg As Graphics = Graphics.FromImage(pic)
-    Public img4 As New Bitmap(600, 600)
-    Dim g4 As Graphics = Graphics.FromImage(img4)
-    Public img5 As New Bitmap(1300, 600)
-    Dim g5 As Graphics = Graphics.FromImage(img5)
+    Dim pic0 As New Bitmap(600, 600)
+    Public pic As Bitmap = pic0
+    Dim pg As Graphics = Graphics.FromImage(pic0)
+    Dim img40 As New Bitmap(600, 600)
+    Public img4 As Bitmap = img40
+    Dim g4 As Graphics = Graphics.FromImage(img40)
+    Dim img50 As New Bitmap(1300, 600)
+    Public img5 As Bitmap = img50
+    Dim g5 As Graphics = Graphics.FromImage(img50)
     Public g4can1 As New Bitmap(600, 600)
     Dim g4c1 As Graphics = Graphics.FromImage(g4can1)
     Public g4can2 As New Bitmap(600, 600)

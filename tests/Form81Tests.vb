@@ -1,6 +1,6 @@
 Public Class Form81Tests
     <Fact>
-    Public Sub PrintRunsTheThreeCodesIntoSectionsAndOpensBothSheets()
+    Public Sub PrintRunsTheThreeCodesIntoSectionsAndOpensBothSheetsThatPrint()
         Dim f = 合同.My.MyProject.Forms
         f.Form81.Show()
         f.Form81.TextBox1.Text = "105"
@@ -19,6 +19,7 @@ Public Class Form81Tests
         ' The answer sheet prints section 3's answers at its foot.
         Assert.True(Inked(f.Form83.page, 0, 1900, 600, 35))
         Assert.False(Inked(f.Form82.page, 0, 1900, 600, 35))
+        Assert.NotNull(PrintedPdf(Sub() f.Form82.Button1.PerformClick()))
         f.Form81.Close()
     End Sub
 
