@@ -96,7 +96,7 @@ Public Class Form11Tests
     Public Sub PickerTileReopensTheSetWithItsExercise()
         Dim p = 合同.My.MyProject.Forms.Form14
         p.Show()
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p.PictureBox8, {EventArgs.Empty})
+        ClickTile(p, 8)
         Dim f = 合同.My.MyProject.Forms.Form11
         Assert.True(f.Visible)
         Assert.Equal("　合同な三角形を合同の記号≡を使って表し，合同条件を答えなさい。", f.monst(1))

@@ -1,15 +1,4 @@
-Imports System.Reflection
-Imports System.Text.RegularExpressions
-
 Public Class Form21Tests
-    Private Shared Function Mondai(f As 合同.Form21) As Button()
-        Return {f.Button1, f.Button2, f.Button3, f.Button6, f.Button5, f.Button4, f.Button12, f.Button11, f.Button10, f.Button15, f.Button14, f.Button13}
-    End Function
-
-    Private Shared Function Kazu(st As String, pat As String) As Integer
-        Return CInt(Regex.Match(st, pat).Groups(1).Value)
-    End Function
-
     <Fact>
     Public Sub EachButtonSetsItsOwnExerciseForForm81()
         Dim f = 合同.My.MyProject.Forms.Form21
@@ -91,12 +80,11 @@ Public Class Form21Tests
         f.Show()
         f.Button12.PerformClick()
         Dim img3 = CType(f.PictureBox3.Image, Bitmap)
-        Dim Sumi = Function(y0 As Integer) Enumerable.Range(0, 1090).Any(Function(x) Enumerable.Range(y0, 40).Any(Function(y) img3.GetPixel(x, y).R < 128))
-        Assert.False(Sumi(0))
+        Assert.False(Inked(img3, 0, 0, 1090, 40))
         f.Button7.PerformClick()
         ' mon7's ten answers fill the first row and go on in the second.
-        Assert.True(Sumi(0))
-        Assert.True(Sumi(50))
+        Assert.True(Inked(img3, 0, 0, 1090, 40))
+        Assert.True(Inked(img3, 0, 50, 1090, 40))
         f.Close()
     End Sub
 
@@ -120,7 +108,7 @@ Public Class Form21Tests
         f.Show()
         f.Button16.PerformClick()
         Dim f24 = Application.OpenForms.OfType(Of 合同.Form24).Single()
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f24.PictureBox8, {EventArgs.Empty})
+        ClickTile(f24, 8)
         Dim f2 = 合同.My.MyProject.Forms.Form21
         Assert.NotSame(f, f2)
         Assert.True(f2.Visible)

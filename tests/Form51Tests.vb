@@ -1,24 +1,4 @@
-Imports System.Reflection
-Imports System.Text.RegularExpressions
-
 Public Class Form51Tests
-    Private Shared Function Mondai(f As 合同.Form51) As Button()
-        Return {f.Button1, f.Button2, f.Button3, f.Button6, f.Button5, f.Button4, f.Button12, f.Button11, f.Button10, f.Button15, f.Button14, f.Button13}
-    End Function
-
-    Private Shared Function Kazu(st As String, pat As String) As Integer
-        Return CInt(Regex.Match(st, pat).Groups(1).Value)
-    End Function
-
-    Private Shared Function Sumi(b As Bitmap, w As Integer, h As Integer) As Boolean
-        For x = 0 To w - 1 Step 2
-            For y = 0 To h - 1 Step 2
-                If b.GetPixel(x, y).R < 128 Then Return True
-            Next
-        Next
-        Return False
-    End Function
-
     <Fact>
     Public Sub EachButtonSetsItsOwnExerciseForForm81AndKotaeDrawsItsAnswers()
         Dim f = 合同.My.MyProject.Forms.Form51
@@ -28,7 +8,7 @@ Public Class Form51Tests
             Mondai(f)(n - 1).PerformClick()
             Assert.True(tasks.Add(f.monst(1)), "mon" & n & " repeats another task")
             Assert.Equal(If(n <= 6, 2, 3), f.miti(16))
-            Assert.True(Sumi(f.pic, 600, 600), "mon" & n & " draws no figure")
+            Assert.True(Inked(f.pic, 0, 0, 600, 600), "mon" & n & " draws no figure")
             ' Type 2 asks four sub-questions; a proof has an answer for each blank and its task without blanks.
             Dim asked = Enumerable.Range(1, 20).Where(Function(k) If(n <= 6, k <= 4, f.monst.Take(14).Any(Function(s) s IsNot Nothing AndAlso s.Contains("( " & k & " )"))))
             Assert.Equal(asked, Enumerable.Range(1, 20).Where(Function(k) f.mkota(k) <> ""))
@@ -37,9 +17,9 @@ Public Class Form51Tests
                 Assert.DoesNotContain(f.stkota, Function(s) s IsNot Nothing AndAlso Regex.IsMatch(s, "\( \d+ \)"))
             End If
             Dim img3 = CType(f.PictureBox3.Image, Bitmap)
-            Assert.False(Sumi(img3, 1090, 140))
+            Assert.False(Inked(img3, 0, 0, 1090, 140))
             f.Button7.PerformClick()
-            Assert.True(Sumi(img3, 1090, 140), "答え draws nothing for mon" & n)
+            Assert.True(Inked(img3, 0, 0, 1090, 140), "答え draws nothing for mon" & n)
         Next
         f.Close()
     End Sub
@@ -104,7 +84,7 @@ Public Class Form51Tests
         f.Show()
         f.Button16.PerformClick()
         Dim f54 = Application.OpenForms.OfType(Of 合同.Form54).Single()
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f54.PictureBox9, {EventArgs.Empty})
+        ClickTile(f54, 9)
         Dim f2 = 合同.My.MyProject.Forms.Form51
         Assert.NotSame(f, f2)
         Assert.True(f2.Visible)

@@ -24,6 +24,20 @@ Friend Module SetForm
     End Function
 
     ''' <summary>
+    ''' The buttons 問1..問C of Form21 or Form51, in order.
+    ''' </summary>
+    Function Mondai(f As 合同.Kumi) As Button()
+        Return {f.Button1, f.Button2, f.Button3, f.Button6, f.Button5, f.Button4, f.Button12, f.Button11, f.Button10, f.Button15, f.Button14, f.Button13}
+    End Function
+
+    ''' <summary>
+    ''' The number that the first group of pat finds in st.
+    ''' </summary>
+    Function Kazu(st As String, pat As String) As Integer
+        Return CInt(Regex.Match(st, pat).Groups(1).Value)
+    End Function
+
+    ''' <summary>
     ''' Clicks 問1..問C in turn: each draws and none repeats another's exercise.
     ''' </summary>
     Function ExercisesDrawn(f As Object) As Integer
