@@ -9,6 +9,8 @@ Partial Class Form71
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            ' libgdiplus crashes finalizing the sheet's Graphics once its printed bitmap is freed.
+            If disposing Then g.Dispose()
         Finally
             MyBase.Dispose(disposing)
         End Try

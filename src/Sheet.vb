@@ -102,6 +102,15 @@ Public Class Sheet
         End If
     End Sub
 
+    ''' <summary>
+    ''' The page's Graphics goes before the page: libgdiplus crashes finalizing a Graphics whose
+    ''' printed bitmap it has already freed.
+    ''' </summary>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then pg.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
     Private Sub pd_PrintPage(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs)
         ev.Graphics.DrawImage(PictureBox1.Image, ev.MarginBounds)
         ev.HasMorePages = False

@@ -50,9 +50,6 @@ Public Class Form71Tests
         Dim f = 合同.My.MyProject.Forms.Form71
         f.Show()
         Assert.NotNull(PrintedPdf(Sub() f.Button2.PerformClick()))
-        ' libgdiplus crashes when it finalizes the sheet's Graphics after its printed bitmap (seen as
-        ' the test domain unloads); the program never frees either, so the test keeps it unfinalized.
-        GC.SuppressFinalize(GetType(Form71).GetField("g", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
         f.Button3.PerformClick()
         Application.DoEvents()
         Assert.NotNull(PrintedPdf(Sub() 合同.My.MyProject.Forms.Form72.Button1.PerformClick()))

@@ -101,4 +101,26 @@ Public Class Form81Tests
             IO.Directory.Delete(dir, True)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub BoxesTakeOnlyDigitsAndBackspaceAndArrowsMoveBetweenThem()
+        Dim f = 合同.My.MyProject.Forms.Form81
+        f.Show()
+        Dim press = GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim handled = Function(c As Char)
+                          Dim e As New KeyPressEventArgs(c)
+                          press.Invoke(f.TextBox2, {e})
+                          Return e.Handled
+                      End Function
+        Assert.Equal({False, False, True, True}, {handled("7"c), handled(ControlChars.Back), handled("a"c), handled("-"c)})
+        Dim down = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        f.TextBox1.Focus()
+        down.Invoke(f.TextBox1, {New KeyEventArgs(Keys.Right)})
+        Assert.Same(f.TextBox2, f.ActiveControl)
+        down.Invoke(f.TextBox2, {New KeyEventArgs(Keys.Right)})
+        Assert.Same(f.TextBox3, f.ActiveControl)
+        down.Invoke(f.TextBox3, {New KeyEventArgs(Keys.Left)})
+        Assert.Same(f.TextBox2, f.ActiveControl)
+        f.Close()
+    End Sub
 End Class
