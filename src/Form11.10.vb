@@ -224,7 +224,7 @@ Partial Public Class Form11
         y2(2) = Math.Sqrt((x(3) - x(1)) ^ 2 + (y(3) - y(1)) ^ 2)
         y2(3) = Math.Sqrt((x(3) - x(4)) ^ 2 + (y(3) - y(4)) ^ 2)
         y2(4) = Math.Sqrt((x(5) - x(4)) ^ 2 + (y(5) - y(4)) ^ 2)
-        y2(5) = Math.Sqrt((x(5) - x(1)) ^ 2 + (y(5) - y(1)) ^ 2)
+        y2(5) = Math.Sqrt((x(5) - x(2)) ^ 2 + (y(5) - y(2)) ^ 2)
 
         SenNum4(x(1), y(1), x(2), y(2), 300, 300, True, size.ToString & "cm", "MS", 16, 10, True)
         SenNum4(x(1), y(1), x(3), y(3), 300, 300, True, (Math.Round(y2(2) / y2(1) * size, 0)).ToString & "cm", "MS", 16, 10, True)
