@@ -218,10 +218,10 @@ Partial Public Class Form11
                 Call g.DrawImage(img2, 700, 100, 300, 300)
 
                 ' These values are set after the original is drawn, so only Sankaku2WToData sees
-                ' them. The original keeps hp2 and hp3 from above, while the copy gets hp1 and
-                ' hp3.
-                hp1 = 1
-                hp2 = 0
+                ' them. The original keeps hp2 and hp3 from above, and the copy gets hp2 and
+                ' hp3 as well.
+                hp1 = 0
+                hp2 = 1
                 hp3 = 1
                 sekip = 1
                 tatepp = 0
@@ -241,9 +241,9 @@ Partial Public Class Form11
                 Call g.DrawImage(img2, 700, 100, 300, 300)
 
                 ' Set after the draw, as in case 10: the original uses hp2 and hp3, and the copy
-                ' uses hp1 and hp3.
-                hp1 = 1
-                hp2 = 0
+                ' uses hp2 and hp3 as well.
+                hp1 = 0
+                hp2 = 1
                 hp3 = 1
                 sekip = 1
                 tatepp = 0
@@ -275,8 +275,8 @@ Partial Public Class Form11
                 Call g.DrawImage(img2, 700, 100, 300, 300)
             Case 14
                 hp1 = 1
-                hp2 = 1
-                hp3 = 0
+                hp2 = 0
+                hp3 = 1
                 sekip = 0
                 tatepp = 1
                 tatemp = 0
@@ -286,8 +286,7 @@ Partial Public Class Form11
                 SankakuW(l1x, l1y, l2x, l2y, l3x, l3y, "A", "B", "C", hp1, hp2, hp3, 20, sekip, tatepp, tatemp, True)
                 Call g.DrawImage(img2, 700, 100, 300, 300)
 
-                ' Set after the draw, so the copy gets hp1 and hp3 while the original keeps hp1
-                ' and hp2.
+                ' Set after the draw, so the copy gets hp1 and hp3, as the original does.
                 hp1 = 1
                 hp2 = 0
                 hp3 = 1
@@ -296,8 +295,8 @@ Partial Public Class Form11
                 tatemp = 0
             Case 15
                 hp1 = 1
-                hp2 = 1
-                hp3 = 0
+                hp2 = 0
+                hp3 = 1
                 sekip = 0
                 tatepp = 1
                 tatemp = 0
@@ -307,8 +306,7 @@ Partial Public Class Form11
                 SankakuW(l1x, l1y, l2x, l2y, l3x, l3y, "A", "B", "C", hp1, hp2, hp3, 20, sekip, tatepp, tatemp, True)
                 Call g.DrawImage(img2, 700, 100, 300, 300)
 
-                ' Set after the draw, as in case 14: the copy differs from the original in hp2 and
-                ' hp3.
+                ' Set after the draw, as in case 14: the copy matches the original.
                 hp1 = 1
                 hp2 = 0
                 hp3 = 1
@@ -340,9 +338,9 @@ Partial Public Class Form11
                 SankakuW(l1x, l1y, l2x, l2y, l3x, l3y, "A", "B", "C", hp1, hp2, hp3, 20, sekip, tatepp, tatemp, True)
                 Call g.DrawImage(img2, 700, 100, 300, 300)
             Case 18
-                hp1 = 0
+                hp1 = 1
                 hp2 = 1
-                hp3 = 1
+                hp3 = 0
                 sekip = 0
                 tatepp = 0
                 tatemp = 1
@@ -352,18 +350,17 @@ Partial Public Class Form11
                 SankakuW(l1x, l1y, l2x, l2y, l3x, l3y, "A", "B", "C", hp1, hp2, hp3, 20, sekip, tatepp, tatemp, True)
                 Call g.DrawImage(img2, 700, 100, 300, 300)
 
-                ' Set after the draw, so the copy gets hp1 and hp3 while the original keeps hp2
-                ' and hp3.
+                ' Set after the draw, so the copy gets hp1 and hp2, as the original does.
                 hp1 = 1
-                hp2 = 0
-                hp3 = 1
+                hp2 = 1
+                hp3 = 0
                 sekip = 0
                 tatepp = 0
                 tatemp = 1
             Case 19
                 hp1 = 1
-                hp2 = 0
-                hp3 = 1
+                hp2 = 1
+                hp3 = 0
                 sekip = 0
                 tatepp = 0
                 tatemp = 1
@@ -372,11 +369,10 @@ Partial Public Class Form11
                 mkota(4) = "△ABC≡△" & llstr(1) & llstr(2) & llstr(3) & "  １組の辺とその両端の角がそれぞれ等しい"
                 SankakuW(l1x, l1y, l2x, l2y, l3x, l3y, "A", "B", "C", hp1, hp2, hp3, 20, sekip, tatepp, tatemp, True)
                 Call g.DrawImage(img2, 700, 100, 300, 300)
-                ' Set after the draw, so the copy gets hp2 and hp3 while the original keeps hp1
-                ' and hp3.
-                hp1 = 0
+                ' Set after the draw, so the copy gets hp1 and hp2, as the original does.
+                hp1 = 1
                 hp2 = 1
-                hp3 = 1
+                hp3 = 0
                 sekip = 0
                 tatepp = 0
                 tatemp = 1
@@ -389,7 +385,7 @@ Partial Public Class Form11
         ' points, so both calls must change together.
         Pt = SankakuWData(l1x, l1y, l2x, l2y, l3x, l3y, 20)
         ' Takes the hp, sekip and tate values as they stand after the Select, which in several
-        ' cases differ from those the original was drawn with.
+        ' cases are set again after the original is drawn.
         Sankaku2WToData(l1x, l1y, l2x, l2y, l3x, l3y, Pt(1), Pt(2), Pt(3), Pt(4), Pt(5), Pt(6), llstr(1), llstr(2), llstr(3), hp1, hp2, hp3, 20, sekip, tatepp, tatemp, "MS", kakudo, atusa)
         Call g.DrawImage(img22, 1000, 100, 300, 300)
 
