@@ -151,7 +151,7 @@ Partial Public Class Form11
 
                 aa1 = aa1 + 分I.Length * 16
                 bb1 = bb1 + 分I.Length
-                g.DrawArc(pen1b, aa1 - 分I.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
+                g.DrawArc(pen1b, xx + aa1 - 分I.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
             ElseIf Strings.Left(st, 1) = "Æ" Then
                 ' ± is built from "+" drawn 2 px high and "-" drawn 8 px low at the same x.
                 g.DrawString("+", fnt, Brushes.Black, xx + aa1 + 3, yy - 2)
@@ -229,7 +229,7 @@ Partial Public Class Form11
                             End If
                         End If
                     Next
-                    If 分子.IndexOf("√") > 0 Then
+                    If 分子.IndexOf("√") >= 0 Then
                         g.DrawLine(pen1b, 筆 + dd1, yy - 11, 筆 + dd1 + 15 * xx筆 - 7, yy - 11)
                     End If
                     For kk4 As Integer = 0 To 分母.Length - 1
@@ -369,5 +369,7 @@ Partial Public Class Form11
             ' Consumes the character just handled; after a group, this removes its closing marker.
             st = st.Remove(0, 1)
         Next
+        g0.Dispose()
+        bmp.Dispose()
     End Sub
 End Class
