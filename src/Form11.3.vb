@@ -175,7 +175,7 @@ Partial Public Class Form11
                     g3.DrawString(st1, fnt, Brushes.Black, xx + dx + 3, yyy)
                     dx = dx + st1.Length * 16
                     cou = cou + st1.Length
-                    g3.DrawArc(pen1b, dx - st1.Length * 8 - 8, yyy - 2, 24, 10, 185, 170)
+                    g3.DrawArc(pen1b, xx + dx - st1.Length * 8 - 8, yyy - 2, 24, 10, 185, 170)
                 ElseIf Strings.Left(st, 1) = "Æ" Then '＋－
                     g3.DrawString("+", fnt, Brushes.Black, xx + dx + 3, yyy - 2)
                     g3.DrawString("-", fnt, Brushes.Black, xx + dx + 3, yyy + 8)
@@ -232,11 +232,11 @@ Partial Public Class Form11
                             plusx = 0
                             For a = 0 To st1.Length - 1
                                 If st1.Substring(a, 1) = "√" Then
-                                    g3.DrawString("√", fnt, Brushes.Black, donoidoi, yyy - 12)
+                                    g3.DrawString("√", fnt, Brushes.Black, donoidoi + w, yyy - 12)
                                     ' A √ in the numerator starts a bar at h. oo = 6 widens the
                                     ' fraction bar and the advance, and sy = 2 nudges the
                                     ' denominator right.
-                                    h = donoidoi + 15 + 5
+                                    h = donoidoi + w + 15 + 5
                                     donoidoi = donoidoi + 15 + 2
                                     oo = 6
                                     sy = 2
@@ -264,39 +264,47 @@ Partial Public Class Form11
                                 End If
 
                             Next
+                            If oo = 6 Then
+                                owari = donoidoi + 5
+                                If owari > plusx And plusx > 0 Then
+                                    g3.DrawLine(pen1b, h, yyy - 11, plusx + w, yyy - 11)
+                                Else
+                                    g3.DrawLine(pen1b, h, yyy - 11, owari + w, yyy - 11)
+                                End If
+                            End If
                             For a = 0 To st2.Length - 1
                                 If st2.Substring(a, 1) >= "a" And st2.Substring(a, 1) <= "z" Then
                                     ' The denominator sits 23 px below the numerator row, 15 px
                                     ' per character.
-                                    g3.DrawString(st2.Substring(a, 1), fntcc, Brushes.Black, xx + dx + 5 + 15 * a, 23 + yyy - 12 - 5 + 2)
+                                    g3.DrawString(st2.Substring(a, 1), fntcc, Brushes.Black, xx + dx + 5 + sy + 15 * a, 23 + yyy - 12 - 5 + 2)
                                 ElseIf st2.Substring(a, 1) = "^" Then
-                                    g3.DrawString("2", fntt, Brushes.Black, xx + dx + 5 + 15 * a, 23 + yyy - 12 + 2) '上付2
+                                    g3.DrawString("2", fntt, Brushes.Black, xx + dx + 5 + sy + 15 * a, 23 + yyy - 12 + 2) '上付2
                                 ElseIf st2.Substring(a, 1) = "ß" Then
-                                    g3.DrawString("√", fnt, Brushes.Black, xx + dx + 5 + 15 * a, 23 + yyy - 8)
+                                    g3.DrawString("√", fnt, Brushes.Black, xx + dx + 5 + sy + 15 * a, 23 + yyy - 8)
                                     ' ß and á draw a √ with a 10 px or 25 px bar. They set moziok,
                                     ' so the rest of the denominator, and any later one, drops 4
                                     ' px.
                                     moziok = True
-                                    g3.DrawLine(pen1b, xx + dx + 15 + 15 * (a + 1), 25 + yyy - 9, xx + dx + 15 + 15 * (a + 1) + 10, 25 + yyy - 9)
+                                    g3.DrawLine(pen1b, xx + dx + 15 + sy + 15 * (a + 1), 25 + yyy - 9, xx + dx + 15 + sy + 15 * (a + 1) + 10, 25 + yyy - 9)
                                 ElseIf st2.Substring(a, 1) = "á" Then
-                                    g3.DrawString("√", fnt, Brushes.Black, xx + dx + 5 + 15 * a, 23 + yyy - 8)
+                                    g3.DrawString("√", fnt, Brushes.Black, xx + dx + 5 + sy + 15 * a, 23 + yyy - 8)
                                     moziok = True
-                                    g3.DrawLine(pen1b, xx + dx + 15 + 15 * (a + 1), 25 + yyy - 9, xx + dx + 15 + 15 * (a + 1) + 25, 25 + yyy - 9)
+                                    g3.DrawLine(pen1b, xx + dx + 15 + sy + 15 * (a + 1), 25 + yyy - 9, xx + dx + 15 + sy + 15 * (a + 1) + 25, 25 + yyy - 9)
                                 Else
                                     If moziok = False Then
-                                        g3.DrawString(st2.Substring(a, 1), fnt, Brushes.Black, xx + dx + 5 + 15 * a, 23 + yyy - 12)
-                                        g3.DrawString(st2.Substring(a, 1), fnt, Brushes.Black, xx + dx + 5 + 15 * a, 23 + yyy - 12)
+                                        g3.DrawString(st2.Substring(a, 1), fnt, Brushes.Black, xx + dx + 5 + sy + 15 * a, 23 + yyy - 12)
+                                        g3.DrawString(st2.Substring(a, 1), fnt, Brushes.Black, xx + dx + 5 + sy + 15 * a, 23 + yyy - 12)
                                     Else
-                                        g3.DrawString(st2.Substring(a, 1), fnt, Brushes.Black, xx + dx + 5 + 15 * a, 23 + yyy - 8)
+                                        g3.DrawString(st2.Substring(a, 1), fnt, Brushes.Black, xx + dx + 5 + sy + 15 * a, 23 + yyy - 8)
                                     End If
                                 End If
                             Next
                             ' The fraction bar is 2 px below the denominator top. Its length
                             ' follows the denominator: 3 characters give 3*13+5 = 44 px, and the
-                            ' line runs to 44+13 px past the start.
+                            ' line runs to 44+13 px past the start, plus oo when a √ is present.
                             w = st2.ToString.Length * 13 + 5
-                            g3.DrawLine(pen1b, xx + dx + 5, 25 + yyy - 12, xx + dx + w + 13, 25 + yyy - 12)
-                            dx = dx + w + 7 + 5
+                            g3.DrawLine(pen1b, xx + dx + 5, 25 + yyy - 12, xx + dx + w + 13 + oo, 25 + yyy - 12)
+                            dx = dx + w + 7 + 5 + oo
                             cou = cou + st2.ToString.Length + 1
                         Else
                             ' The numerator is as long or longer here, so w shifts the denominator
@@ -412,5 +420,7 @@ Partial Public Class Form11
             st = st.Remove(0, 1)
 
         Next
+        gm1.Dispose()
+        bmp1.Dispose()
     End Sub
 End Class
