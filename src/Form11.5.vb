@@ -380,10 +380,14 @@ Partial Public Class Form11
         Ang1 = Math.Atan2(y1 - y2, x1 - x2) * 180.0 / Math.PI
         Ang2 = Math.Atan2(y3 - y2, x3 - x2) * 180.0 / Math.PI
         ' Atan2 gives −180 to 180. When the two directions differ by more than 180, adding 360 to
-        ' Ang1 shifts their average by 180, so it points into the angle. Example: −170 and 170
+        ' the smaller one shifts their average by 180, so it points into the angle. Example: −170 and 170
         ' become 190 and 170, giving 180 instead of 0.
         If Math.Abs(Ang2 - Ang1) > 180 Then
-            Ang1 = 360 + Ang1
+            If Ang1 < Ang2 Then
+                Ang1 = 360 + Ang1
+            Else
+                Ang2 = 360 + Ang2
+            End If
         End If
         ' 開始角・終了角を求める
         If Ang1 > Ang2 Then
