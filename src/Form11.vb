@@ -106,6 +106,8 @@ Partial Public Class Form11
         ' The local g hides the field g, so this draws on g3. The white 30x60 image is stretched
         ' to height bai.
         g3.DrawImage(canvas, xx - 10, yy - 13, 30, bai)
+        g.Dispose()
+        canvas.Dispose()
     End Sub
     Public Sub gkakko(ByVal xx As Integer, ByVal yy As Integer, ByVal bai As Integer)
         '-- 描画先とするImageオブジェクトを作成する
@@ -120,6 +122,8 @@ Partial Public Class Form11
 
         ' Same brace as kakko, but drawn on the field g instead of g3.
         g.DrawImage(canvas, xx - 10, yy - 13, 30, bai)
+        gc.Dispose()
+        canvas.Dispose()
     End Sub
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
