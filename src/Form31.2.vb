@@ -188,7 +188,7 @@ Partial Public Class Form31
                                                                 ' The arc's x is rr, less half the run width (8 px
                                                                 ' per character), less 8. Sweeping 170 degrees from
                                                                 ' 185 draws the upper half of a 24 x 10 ellipse.
-                                                                g.DrawArc(pen1b, rr - ss.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
+                                                                g.DrawArc(pen1b, xx + rr - ss.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
 
                                                             Else
                                                                 If Strings.Left(st, 1) = "Æ" Then
@@ -296,7 +296,7 @@ Partial Public Class Form31
                                                                                                     End If
 
                                                                                                 Next ww
-                                                                                                If st0.IndexOf("√") > 0 Then
+                                                                                                If st0.IndexOf("√") >= 0 Then
                                                                                                     g.DrawLine(pen1b, tax + tak, yy - 11, tax + tak + 15 * tay - 7, yy - 11)
                                                                                                 End If
 
@@ -513,6 +513,8 @@ Partial Public Class Form31
             End If
             st = st.Remove(0, 1)
         Next ii
+        g1.Dispose()
+        bmp1.Dispose()
 
 
     End Sub

@@ -169,7 +169,7 @@ Public Class Gyou
                                                                 g.DrawString(ss, fnt, Brushes.Black, xx + rr + 3, yy)
                                                                 rr = rr + ss.Length * 16
                                                                 gg = gg + ss.Length
-                                                                g.DrawArc(pen1b, rr - ss.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
+                                                                g.DrawArc(pen1b, xx + rr - ss.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
 
                                                             Else
                                                                 If Strings.Left(st, 1) = "Æ" Then
@@ -256,7 +256,7 @@ Public Class Gyou
                                                                                                     End If
 
                                                                                                 Next ww
-                                                                                                If st0.IndexOf("√") > 0 Then
+                                                                                                If st0.IndexOf("√") >= 0 Then
                                                                                                     g.DrawLine(pen1b, tax + tak, yy - 11, tax + tak + 15 * tay - 7, yy - 11)
                                                                                                 End If
 
@@ -429,6 +429,8 @@ Public Class Gyou
             End If
             st = st.Remove(0, 1)
         Next ii
+        g1.Dispose()
+        bmp1.Dispose()
     End Sub
 End Class
 
