@@ -156,7 +156,7 @@ Partial Public Class Form31
                 lu = lu + a.Length * 16
                 w2 = w2 + a.Length
                 ' This is the upper half of a 24 by 10 ellipse, sweeping 170 degrees from 185.
-                g3.DrawArc(pen1b, lu - a.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
+                g3.DrawArc(pen1b, xx + lu - a.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
             ElseIf Strings.Left(st, 1) = "Æ" Then
                 ' The + and - are stacked 10 px apart to form one combined sign.
                 g3.DrawString("+", fnt, Brushes.Black, xx + lu + 3, yy - 2)
@@ -219,8 +219,8 @@ Partial Public Class Form31
                                 ' px, and st4, which moves the denominator right by 2 px. n2 is
                                 ' where the root's overbar starts.
                                 If b.Substring(b3, 1) = "√" Then
-                                    g3.DrawString("√", fnt, Brushes.Black, nn3, yy - 12)
-                                    n2 = nn3 + 15 + 5
+                                    g3.DrawString("√", fnt, Brushes.Black, nn3 + mv3, yy - 12)
+                                    n2 = nn3 + mv3 + 15 + 5
                                     nn3 = nn3 + 15 + 2
                                     w3 = 6
                                     st4 = 2
@@ -247,6 +247,15 @@ Partial Public Class Form31
                                     End If
                                 End If
                             Next
+                            If w3 = 6 Then
+                                c3 = nn3 + mv3 + 5
+                                If c3 > st3 + mv3 And st3 > 0 Then
+                                    g3.DrawLine(pen1b, n2, yy - 11, st3 + mv3, yy - 11)
+                                Else
+                                    g3.DrawLine(pen1b, n2, yy - 11, c3, yy - 11)
+                                End If
+                            End If
+                            lu = lu + st4
 
                             For b3 = 0 To a.Length - 1
                                 If a.Substring(b3, 1) >= "a" And a.Substring(b3, 1) <= "z" Then
@@ -270,11 +279,12 @@ Partial Public Class Form31
                                     End If
                                 End If
                             Next
+                            lu = lu - st4
                             ' When the denominator is longer it sets the bar length. For example,
                             ' three characters give 3 * 13 + 5 = 44, drawn out to k + 13.
                             k = ((a.ToString.Length) * 13) + 5
-                            g3.DrawLine(pen1b, xx + lu + 5, 25 + yy - 12, xx + lu + k + 13, 25 + yy - 12)
-                            lu = lu + k + 7 + 5
+                            g3.DrawLine(pen1b, xx + lu + 5, 25 + yy - 12, xx + lu + k + 13 + w3, 25 + yy - 12)
+                            lu = lu + k + 7 + 5 + w3
                             w2 = w2 + a.ToString.Length + 1
                         Else
                             mv3 = (b.ToString.Length - a.ToString.Length) * 7
@@ -390,6 +400,8 @@ Partial Public Class Form31
             End If
             st = st.Remove(0, 1)
         Next
+        g2.Dispose()
+        bm2.Dispose()
     End Sub
 
 End Class
