@@ -144,7 +144,7 @@ Partial Public Class Form31
         mmh(6) = (mmh(3) - mmh(2)) * (mmd(6) - mmd(2)) / (mmd(3) - mmd(2)) + mmh(2)
         pg.DrawLine(pen2b, mmd(6), mmh(6), mmd(4), mmh(4))
 
-        ks12 = 170 - Math.Atan2(mmh(4) + 0 - mmh(6) + 0, mmd(6) + 0 - mmd(5) + 0) / Math.PI * 180
+        ks12 = Math.Atan2(mmh(4) + 0 - mmh(6) + 0, mmd(4) + 0 - mmd(6) + 0) / Math.PI * 180
         moh2 = 20
         x1 = mmd(6) + moh2 * Math.Cos(ks12 / 180 * Math.PI)
         y1 = mmh(6) + moh2 * Math.Sin(ks12 / 180 * Math.PI)
@@ -542,7 +542,7 @@ Partial Public Class Form31
         miti(1) = 0
         miti(2) = 100 : miti(3) = 140 : miti(4) = 180
         miti(5) = 220 : miti(6) = 260 : miti(7) = 300 : miti(8) = 340
-        miti(9) = 380 : miti(10) = 420 : miti(11) = 460 : miti(11) = 500
+        miti(9) = 380 : miti(10) = 420 : miti(11) = 460 : miti(12) = 500
 
         miti(16) = 3 : miti(17) = 500 : miti(18) = 830
         miti(19) = 50 : miti(20) = 46
