@@ -610,6 +610,7 @@ Partial Public Class Form31
         Gyou2(60, 0 + 260, t(6), 35)
         Gyou2(60, 0 + 300, t(7), 35)
         Gyou2(60, 0 + 340, t(8), 35)
+        Gyou2(60, 0 + 380, t(9), 35)
 
         itist(1) = 0
         itist(2) = 250
@@ -633,6 +634,7 @@ Partial Public Class Form31
         miti(6) = 260
         miti(7) = 300
         miti(8) = 340
+        miti(9) = 380
         miti(16) = 3
         miti(17) = 500
         miti(18) = 775
