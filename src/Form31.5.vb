@@ -600,7 +600,7 @@ Partial Public Class Form31
         mkota(8) = "△ABD≡△CDB"
 
         '作問'
-        g.DrawImage(pic, 750, 50, 500, 500)
+        g.DrawImage(pic, 775, 50, 500, 500)
         Gyou2(0, 0, "問", 5)
         Gyou2(20, 0, t(1), 46)
         Gyou2(60, 0 + 100, t(2), 35)

@@ -76,8 +76,8 @@ Partial Public Class Form31
         mkota(7) = "２組の辺とその間の角"
         mkota(8) = "△ABC≡△CDA"
 
-        ' pic is scaled into a 500 by 500 box at (750, 50).
-        g.DrawImage(pic, 750, 50, 500, 500)
+        ' pic is scaled into a 500 by 500 box at (775, 50).
+        g.DrawImage(pic, 775, 50, 500, 500)
 
         Gyou2(0, 0, "問", 5)
         Gyou2(20, 0, dai(1), 46)

@@ -507,7 +507,7 @@ Partial Public Class Form41
         mkota(9) = "中点"
         mkota(10) = "平行四辺形"
 
-        g.DrawImage(pic, 775, 50, 500, 500)
+        g.DrawImage(pic, 830, 50, 500, 500)
         PictureBox1.Image = img
 
         Call gyou2(0, 0, "問", 5)

@@ -126,8 +126,8 @@ Partial Public Class Form41
         mkota(9) = "中点"
         mkota(10) = "平行四辺形"
 
-        ' Draws pic scaled to 500 by 500 at x 775, to the right of the text area.
-        g.DrawImage(pic, 775, 50, 500, 500)
+        ' Draws pic scaled to 500 by 500 at x 830, to the right of the text area.
+        g.DrawImage(pic, 830, 50, 500, 500)
 
         PictureBox1.Image = img
 
@@ -321,7 +321,7 @@ Partial Public Class Form41
         mkota(9) = "中点"
         mkota(10) = "平行四辺形"
 
-        g.DrawImage(pic, 775, 50, 500, 500)
+        g.DrawImage(pic, 830, 50, 500, 500)
 
         PictureBox1.Image = img
 
@@ -492,7 +492,7 @@ Partial Public Class Form41
         mkota(10) = "△ABE≡△CDF"
         mkota(11) = "AE=CF"
 
-        g.DrawImage(pic, 775, 50, 500, 500)
+        g.DrawImage(pic, 830, 50, 500, 500)
 
         PictureBox1.Image = img
 
@@ -665,7 +665,7 @@ Partial Public Class Form41
         mkota(11) = "DE=BF"
 
 
-        g.DrawImage(pic, 775, 50, 500, 500)
+        g.DrawImage(pic, 830, 50, 500, 500)
 
         PictureBox1.Image = img
 
