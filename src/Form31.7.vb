@@ -11,7 +11,7 @@ Partial Public Class Form31
         Dim mon As String() = New String(20) {}
 
         ' monnum records which of the twelve problems was built last.
-        monnum = 6
+        monnum = 12
         g.FillRectangle(Brushes.White, 0, 0, 1300, 600)
         pg.FillRectangle(Brushes.White, 0, 0, 600, 600)
 
