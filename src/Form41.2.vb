@@ -262,7 +262,7 @@ Partial Public Class Form41
                                                                 ' upper half of the 24x10 ellipse. Its centre is len
                                                                 ' * 8 - 4 px back from the new gx, near the middle
                                                                 ' of the text.
-                                                                g.DrawArc(pen1b, gx - s1.Length * 8 - 8, yy - 2, 24, 10, 180 + 5, 170)
+                                                                g.DrawArc(pen1b, xx + gx - s1.Length * 8 - 8, yy - 2, 24, 10, 180 + 5, 170)
                                                             Else
                                                                 If Strings.Left(st, 1) = "Æ" Then
                                                                     ' The ± sign is built from + raised 2 px and -
@@ -688,6 +688,9 @@ Partial Public Class Form41
             st = st.Remove(0, 1)
 
         Next
+
+        tempGraphics.Dispose()
+        face.Dispose()
 
     End Sub
 
