@@ -161,8 +161,8 @@ Partial Public Class Form41
                 n = n + strstr.Length
                 ' GDI+ angles run clockwise from the x-axis, so 185° to 355° is the upper half: a
                 ' shallow 24 × 10 arc. Example: two characters from st3 = 0 give st3 = 32, arc x =
-                ' 32 - 16 - 8 = 8, spanning 8 to 32.
-                g3.DrawArc(pen1b, st3 - strstr.Length * 8 - 8, yy - 2, 16 + 8, 10, 185, 170)
+                ' xx + 32 - 16 - 8 = xx + 8, spanning xx + 8 to xx + 32.
+                g3.DrawArc(pen1b, xx + st3 - strstr.Length * 8 - 8, yy - 2, 16 + 8, 10, 185, 170)
             ElseIf Strings.Left(st, 1) = "Æ" Then
                 ' + is drawn 2 px up and - 8 px down in one 17 px slot to form ±.
                 g3.DrawString("+", fnt, Brushes.Black, xx + st3 + 3, yy - 2)
@@ -220,7 +220,7 @@ Partial Public Class Form41
                             ' A root in the numerator sets xxmm2 = 6 to widen the bar and bf = 2
                             ' to nudge the denominator. yymm holds the overline's start.
                             If strstr.Substring(mss, 1) = "√" Then
-                                g3.DrawString("√", fnt, Brushes.Black, xxmm, yy - 12)
+                                g3.DrawString("√", fnt, Brushes.Black, xxmm + ms2, yy - 12)
                                 yymm = xxmm + 15 + 5
                                 xxmm = xxmm + 15 + 2
                                 xxmm2 = 6
@@ -248,6 +248,15 @@ Partial Public Class Form41
                                 End If
                             End If
                         Next
+                        If xxmm2 = 6 Then
+                            yymm2 = xxmm + 5
+                            If yymm2 > xxm And xxm > 0 Then
+                                g3.DrawLine(pen1b, yymm + ms2, yy - 11, xxm + ms2, yy - 11)
+                            Else
+                                g3.DrawLine(pen1b, yymm + ms2, yy - 11, yymm2 + ms2, yy - 11)
+                            End If
+                        End If
+                        st3 = st3 + bf
                         For mss = 0 To strstr2.Length - 1
                             If strstr2.Substring(mss, 1) >= "a" And strstr2.Substring(mss, 1) <= "z" Then
                                 g3.DrawString(strstr2.Substring(mss, 1), fntcc, Brushes.Black, xx + st3 + 5 + 15 * mss, 23 + yy - 12 - 5 + 2)
@@ -276,11 +285,12 @@ Partial Public Class Form41
 
                             End If
                         Next
+                        st3 = st3 - bf
                         ' The bar width follows the longer denominator at 13 px per glyph.
                         ' Example: 3 glyphs give 44, a bar from +5 to +57, and an advance of 56.
                         tabw = strstr2.ToString.Length * 13 + 5
-                        g3.DrawLine(pen1b, xx + st3 + 5, 25 + yy - 12, xx + st3 + tabw + 13, 25 + yy - 12)
-                        st3 = st3 + tabw + 7 + 5
+                        g3.DrawLine(pen1b, xx + st3 + 5, 25 + yy - 12, xx + st3 + tabw + 13 + xxmm2, 25 + yy - 12)
+                        st3 = st3 + tabw + 7 + 5 + xxmm2
                         ' The fraction counts as its longer part plus one for wrapping.
                         n = n + strstr2.ToString.Length + 1
                     Else
@@ -395,5 +405,7 @@ Partial Public Class Form41
             End If
             st = st.Remove(0, 1)
         Next
+        gazo2.Dispose()
+        img9.Dispose()
     End Sub
 End Class
