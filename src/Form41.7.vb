@@ -186,9 +186,9 @@ Partial Public Class Form41
     ''' </summary>
     Private Sub Form71_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         Form108.Close()
-        Form103.Close()
-        Form106.Close()
-        Form107.Close()
+        Form42.Close()
+        Form43.Close()
+        Form44.Close()
         Form108.Close()
         Form25.Close()
     End Sub
