@@ -13,6 +13,8 @@ Partial Public Class Form61
 
         gr.DrawString("{", fntc, Brushes.Black, 0, 0)
         g3.DrawImage(bmp, xx - 10, yy - 13, 30, bai)
+        gr.Dispose()
+        bmp.Dispose()
     End Sub
 
     ''' <summary>
@@ -25,6 +27,8 @@ Partial Public Class Form61
 
         gr.DrawString("{", fntc, Brushes.Black, 0, 0)
         g.DrawImage(bmp, xx - 10, yy - 13, 30, bai)
+        gr.Dispose()
+        bmp.Dispose()
     End Sub
 
     Sub Gyou2(ByVal xx As Integer, ByVal yy As Integer, ByVal st As String, ByVal su As Integer)
@@ -196,7 +200,7 @@ Partial Public Class Form61
                 y2 += bunbo.Length
                 ' The arc sweeps 170 degrees starting at 185, which gives the upper part of a 24
                 ' by 10 ellipse above the group.
-                g.DrawArc(pen1b, x2 - bunbo.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
+                g.DrawArc(pen1b, xx + x2 - bunbo.Length * 8 - 8, yy - 2, 24, 10, 185, 170)
             ElseIf Microsoft.VisualBasic.Left(st, 1) = "Æ" Then
                 ' Plus-minus is a "+" and a "-" at the same x, 10 pixels apart.
                 g.DrawString("+", fnt, Brushes.Black, xx + x2 + 3, yy - 2)
@@ -281,7 +285,7 @@ Partial Public Class Form61
                                 End If
                             End If
                         Next
-                        If bunsi.IndexOf("√") > 0 Then
+                        If bunsi.IndexOf("√") >= 0 Then
                             g.DrawLine(pen1b, r + space, yy - 11, r + space + 15 * ii - 7, yy - 11)
                         End If
 
@@ -427,6 +431,8 @@ Partial Public Class Form61
             End If
             st = st.Remove(0, 1)
         Next
+        gr.Dispose()
+        bmp.Dispose()
 
 
     End Sub
