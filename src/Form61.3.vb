@@ -220,7 +220,7 @@ Partial Public Class Form61
                         f = 0 : ff = 0 : g = 0 : gg = 0 : kk = 0
                         For i = 0 To ssa.Length - 1
                             If ssa.Substring(i, 1) = "√" Then
-                                g3.DrawString("√", fnt, Brushes.Black, z, yy - 12)
+                                g3.DrawString("√", fnt, Brushes.Black, z + k, yy - 12)
                                 ' After a √ in the numerator, ff is where its overline starts. f =
                                 ' 6 widens the bar and the advance by 6, and gg = 2 shifts the
                                 ' denominator right.
@@ -247,6 +247,15 @@ Partial Public Class Form61
                                 End If
                             End If
                         Next
+                        If f = 6 Then
+                            kk = z + 5
+                            If kk > g And g > 0 Then
+                                g3.DrawLine(pen1b, ff + k, yy - 11, g + k, yy - 11)
+                            Else
+                                g3.DrawLine(pen1b, ff + k, yy - 11, kk + k, yy - 11)
+                            End If
+                        End If
+                        ss = ss + gg
                         For i = 0 To ssb.Length - 1
                             If ssb.Substring(i, 1) >= "a" And ssb.Substring(i, 1) <= "z" Then
                                 ' Denominator row is 23 px below the numerator row. Positions step
@@ -273,9 +282,10 @@ Partial Public Class Form61
                         Next
                         ' Bar length follows the longer part. Example: a 2-character denominator
                         ' gives kk = 31, a bar from ss+5 to ss+44, and a 43 px advance.
+                        ss = ss - gg
                         kk = ssb.ToString.Length * 13 + 5
-                        g3.DrawLine(pen1b, xx + ss + 5, 25 + yy - 12, xx + ss + kk + 13, 25 + yy - 12)
-                        ss = ss + kk + 7 + 5
+                        g3.DrawLine(pen1b, xx + ss + 5, 25 + yy - 12, xx + ss + kk + 13 + f, 25 + yy - 12)
+                        ss = ss + kk + 7 + 5 + f
                         ' The fraction counts as the longer part's length plus one unit.
                         syo = syo + ssb.ToString.Length + 1
                     Else
@@ -378,6 +388,8 @@ Partial Public Class Form61
             End If
             st = st.Remove(0, 1)
         Next
+        bbg.Dispose()
+        bb.Dispose()
     End Sub
 
 End Class
