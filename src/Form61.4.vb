@@ -44,7 +44,7 @@ Partial Public Class Form61
                 pg.DrawLine(pen1b, hosu1x, hosu1y, hosu3x, hosu3y)
                 pg.DrawLine(pen1b, hosu2x, hosu2y, hosu3x, hosu3y)
             Case 3
-                g.DrawLine(pen2b, cx, cy, se(1), se(2))
+                pg.DrawLine(pen2b, cx, cy, se(1), se(2))
                 ang = (Math.Atan2(cy - se(2), cx - se(1)) / Math.PI * 180)
                 Dim h As Integer
                 Dim hosu1x, hosu1y As Integer
