@@ -83,7 +83,7 @@ Public Class Form71
         y = 0
         For k = 1 To st.Length
 
-            If Strings.Left(st, 1) >= "a" And Strings.Left(st, k) <= "z" Then
+            If Strings.Left(st, 1) >= "a" And Strings.Left(st, 1) <= "z" Then
                 g.DrawString(Strings.Left(st, 1), fntcc, System.Drawing.Brushes.Black, w, y - 6)
                 w += 15
                 c += 1
@@ -141,7 +141,7 @@ Public Class Form71
         ' and pads st with spaces, so Remove(0, 1) at the end never runs past an empty string.
         For k = 1 To st.Length
 
-            If Strings.Left(st, 1) >= "a" And Strings.Left(st, k) <= "z" Then
+            If Strings.Left(st, 1) >= "a" And Strings.Left(st, 1) <= "z" Then
                 ' Latin letters use the italic font, 6 px higher. m and w get a wider step of 22
                 ' px.
                 g.DrawString(Strings.Left(st, 1), fntcc, System.Drawing.Brushes.Black, xx + x, yy - 6)
@@ -193,10 +193,10 @@ Public Class Form71
                                     st = st.Remove(0, 1) & " "
                                     p = st.IndexOf("/")
                                     top = Strings.Left(st, p)
-                                    st = st.Remove(0, p + 1) & "   　  "
+                                    st = st.Remove(0, p + 1) & "   　  " & New String(" "c, p)
                                     p = st.IndexOf("#")
                                     fra = Strings.Left(st, p)
-                                    st = st.Remove(0, p) & "    　 "
+                                    st = st.Remove(0, p) & "    　 " & New String(" "c, p)
                                     ' A numerator of "0" is drawn as plain 0, and a denominator of
                                     ' "1" as the numerator alone. Anything else is stacked with a
                                     ' bar.
@@ -288,7 +288,7 @@ Public Class Form71
 
         For k = 1 To st.Length
 
-            If Strings.Left(st, 1) >= "a" And Strings.Left(st, k) <= "z" Then
+            If Strings.Left(st, 1) >= "a" And Strings.Left(st, 1) <= "z" Then
                 g3.DrawString(Strings.Left(st, 1), fntcc, System.Drawing.Brushes.Black, xx + x, yy - 6)
                 x += 15
                 c += 1
@@ -328,10 +328,10 @@ Public Class Form71
                                     st = st.Remove(0, 1) & " "
                                     p = st.IndexOf("/")
                                     top = Strings.Left(st, p)
-                                    st = st.Remove(0, p + 1) & "   　  "
+                                    st = st.Remove(0, p + 1) & "   　  " & New String(" "c, p)
                                     p = st.IndexOf("#")
                                     fra = Strings.Left(st, p)
-                                    st = st.Remove(0, p) & "    　 "
+                                    st = st.Remove(0, p) & "    　 " & New String(" "c, p)
                                     If top = "0" Then
                                         g3.DrawString("0", fnt, System.Drawing.Brushes.Black, xx + x, yy)
                                         x += 15
