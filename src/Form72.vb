@@ -83,6 +83,8 @@ Public Class Form72
 
         'イメージを解放する
         memoryImage.Dispose()
+        ppd.Dispose()
+        pd.Dispose()
     End Sub
 
     ''' <summary>
@@ -136,6 +138,7 @@ Public Class Form72
 
         Button1.Hide()
         Me.BackColor = Color.White
+        Me.Refresh()
         PrintForm(Me)
         Me.BackColor = SystemColors.Control
         Button1.Show()
@@ -248,11 +251,11 @@ Public Class Form72
 
                 Dim a As Integer = st.IndexOf("/")
                 Dim b As String = Microsoft.VisualBasic.Left(st, a)
-                st = st.Remove(0, a + 1) + "   　  "
+                st = st.Remove(0, a + 1) + "   　  " + New String(" "c, a)
 
                 Dim c As Integer = st.IndexOf("#")
                 Dim d As String = Microsoft.VisualBasic.Left(st, c)
-                st = st.Remove(0, c) + "    　 "
+                st = st.Remove(0, c) + "    　 " + New String(" "c, c)
 
                 ' A numerator of "0" prints just 0, and a denominator of "1" prints the numerator
                 ' alone. Otherwise the shorter part is centred by 7 px per extra character.
@@ -362,11 +365,11 @@ Public Class Form72
 
                 Dim a As Integer = st.IndexOf("/")
                 Dim b As String = Microsoft.VisualBasic.Left(st, a)
-                st = st.Remove(0, a + 1) + "   　  "
+                st = st.Remove(0, a + 1) + "   　  " + New String(" "c, a)
 
                 Dim c As Integer = st.IndexOf("#")
                 Dim d As String = Microsoft.VisualBasic.Left(st, c)
-                st = st.Remove(0, c) + "    　 "
+                st = st.Remove(0, c) + "    　 " + New String(" "c, c)
 
                 If b = "0" Then
                     g3.DrawString("0", fnt, Brushes.Black, xx + m, yy)
