@@ -11,7 +11,7 @@ Partial Public Class Form81
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
 
         ' This test only catches an exactly empty box. Text made only of spaces is not "" and goes
-        ' on to Integer.Parse. No array or drawing surface has been touched yet at this point.
+        ' on to the range test. No array or drawing surface has been touched yet at this point.
         If TextBox1.Text = "" Then
             MessageBox.Show("数値が入力されていません。" & vbCr &
             "101～12,201～12,301～12,401～412,501～512," & vbCr &
@@ -21,22 +21,20 @@ Partial Public Class Form81
             Exit Sub
         Else
         End If
-        ' Integer.Parse throws FormatException on text that is not a whole number, and
-        ' OverflowException on values outside Int32. The range tests below are only reached with
-        ' numeric text.
-        If Integer.Parse(TextBox1.Text) >= 101 And Integer.Parse(TextBox1.Text) <= 112 Then
+        ' Text that is not a whole number counts as 0, which no range below takes.
+        Dim value As Integer
+        If Not Integer.TryParse(TextBox1.Text, value) Then value = 0
+        If value >= 101 And value <= 112 Then
         Else
-            ' VB's And evaluates both sides, so the text is parsed again for each bound. The
-            ' result is the same, since the text does not change between the calls.
-            If Integer.Parse(TextBox1.Text) >= 201 And Integer.Parse(TextBox1.Text) <= 212 Then
+            If value >= 201 And value <= 212 Then
             Else
-                If Integer.Parse(TextBox1.Text) >= 301 And Integer.Parse(TextBox1.Text) <= 312 Then
+                If value >= 301 And value <= 312 Then
                 Else
-                    If Integer.Parse(TextBox1.Text) >= 401 And Integer.Parse(TextBox1.Text) <= 412 Then
+                    If value >= 401 And value <= 412 Then
                     Else
-                        If Integer.Parse(TextBox1.Text) >= 501 And Integer.Parse(TextBox1.Text) <= 512 Then
+                        If value >= 501 And value <= 512 Then
                         Else
-                            If Integer.Parse(TextBox1.Text) >= 601 And Integer.Parse(TextBox1.Text) <= 612 Then
+                            If value >= 601 And value <= 612 Then
                             Else
                                 ' The message lists the accepted ranges and the keys the box is
                                 ' meant to take.
@@ -901,17 +899,18 @@ Partial Public Class Form81
         ' This is the same range test as for TextBox1. If it fails, TextBox2 is cleared and
         ' focused while slot 1 stays filled. The same code may be entered in two boxes: its loader
         ' then runs twice and the same 20 items fill two slots.
-        If Integer.Parse(TextBox2.Text) >= 101 And Integer.Parse(TextBox2.Text) <= 112 Then
+        If Not Integer.TryParse(TextBox2.Text, value) Then value = 0
+        If value >= 101 And value <= 112 Then
         Else
-            If Integer.Parse(TextBox2.Text) >= 201 And Integer.Parse(TextBox2.Text) <= 212 Then
+            If value >= 201 And value <= 212 Then
             Else
-                If Integer.Parse(TextBox2.Text) >= 301 And Integer.Parse(TextBox2.Text) <= 312 Then
+                If value >= 301 And value <= 312 Then
                 Else
-                    If Integer.Parse(TextBox2.Text) >= 401 And Integer.Parse(TextBox2.Text) <= 412 Then
+                    If value >= 401 And value <= 412 Then
                     Else
-                        If Integer.Parse(TextBox2.Text) >= 501 And Integer.Parse(TextBox2.Text) <= 512 Then
+                        If value >= 501 And value <= 512 Then
                         Else
-                            If Integer.Parse(TextBox2.Text) >= 601 And Integer.Parse(TextBox2.Text) <= 612 Then
+                            If value >= 601 And value <= 612 Then
                             Else
                                 MessageBox.Show("101～12,201～12,301～12,401～412,501～512" & vbCr &
                                 "601～612の数字を入力して下さい。" & vbCr & "使用できるkeyは0～9とBSです。")
@@ -1751,17 +1750,18 @@ Partial Public Class Form81
         End If
         ' This is the same accepted ranges and parse behaviour as for the first two boxes. A
         ' failed value clears TextBox3 and refocuses it, while slots 1 and 2 stay filled.
-        If Integer.Parse(TextBox3.Text) >= 101 And Integer.Parse(TextBox3.Text) <= 112 Then
+        If Not Integer.TryParse(TextBox3.Text, value) Then value = 0
+        If value >= 101 And value <= 112 Then
         Else
-            If Integer.Parse(TextBox3.Text) >= 201 And Integer.Parse(TextBox3.Text) <= 212 Then
+            If value >= 201 And value <= 212 Then
             Else
-                If Integer.Parse(TextBox3.Text) >= 301 And Integer.Parse(TextBox3.Text) <= 312 Then
+                If value >= 301 And value <= 312 Then
                 Else
-                    If Integer.Parse(TextBox3.Text) >= 401 And Integer.Parse(TextBox3.Text) <= 412 Then
+                    If value >= 401 And value <= 412 Then
                     Else
-                        If Integer.Parse(TextBox3.Text) >= 501 And Integer.Parse(TextBox3.Text) <= 512 Then
+                        If value >= 501 And value <= 512 Then
                         Else
-                            If Integer.Parse(TextBox3.Text) >= 601 And Integer.Parse(TextBox3.Text) <= 612 Then
+                            If value >= 601 And value <= 612 Then
                             Else
                                 MessageBox.Show("101～12,201～12,301～12,401～412,501～512" & vbCr &
                                 "601～612の数字を入力して下さい。" & vbCr & "使用できるkeyは0～9とBSです。")

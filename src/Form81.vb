@@ -123,22 +123,24 @@ Partial Public Class Form81
         If TextBox1.Text <> "" Then
             ' Each range runs from x01 to x10, and the next two boxes get the start plus 1 and
             ' plus 2, so 110 gives 111 and 112.
-            If Integer.Parse(TextBox1.Text) >= 101 And Integer.Parse(TextBox1.Text) <= 110 Then
+            Dim value As Integer
+            If Not Integer.TryParse(TextBox1.Text, value) Then value = 0
+            If value >= 101 And value <= 110 Then
                 TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
                 TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
-            ElseIf Integer.Parse(TextBox1.Text) >= 201 And Integer.Parse(TextBox1.Text) <= 210 Then
+            ElseIf value >= 201 And value <= 210 Then
                 TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
                 TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
-            ElseIf Integer.Parse(TextBox1.Text) >= 301 And Integer.Parse(TextBox1.Text) <= 310 Then
+            ElseIf value >= 301 And value <= 310 Then
                 TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
                 TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
-            ElseIf Integer.Parse(TextBox1.Text) >= 401 And Integer.Parse(TextBox1.Text) <= 410 Then
+            ElseIf value >= 401 And value <= 410 Then
                 TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
                 TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
-            ElseIf Integer.Parse(TextBox1.Text) >= 501 And Integer.Parse(TextBox1.Text) <= 510 Then
+            ElseIf value >= 501 And value <= 510 Then
                 TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
                 TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
-            ElseIf Integer.Parse(TextBox1.Text) >= 601 And Integer.Parse(TextBox1.Text) <= 610 Then
+            ElseIf value >= 601 And value <= 610 Then
                 TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
                 TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
             Else
