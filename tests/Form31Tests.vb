@@ -17,6 +17,19 @@ Public Class Form31Tests
         Next
     End Sub
 
+    ''' <summary>
+    ''' 問6 draws its last proof line, blank (8), and places it for the sheets.
+    ''' </summary>
+    <Fact>
+    Public Sub Mon6DrawsItsLastProofLine()
+        Dim f = 合同.My.MyProject.Forms.Form31
+        f.Show()
+        f.Button4.PerformClick()
+        Assert.Contains("( 8 )", f.monst(9))
+        Assert.True(Inked(f.PictureBox1.Image, 60, 395, 300, 20))
+        Assert.Equal(380, f.miti(9))
+    End Sub
+
     <Fact>
     Public Sub AnswerButtonDrawsTheAnswers()
         Dim f = 合同.My.MyProject.Forms.Form31

@@ -44,6 +44,9 @@ Public Class Form41Tests
         Assert.Equal({"△OFB", "平行四辺形", "DE=BF"}, {f.monkotas(1), f.monkotas(30), f.monkotas(51)})
         Assert.True(forms.Form42.Visible And forms.Form43.Visible)
         Assert.True(Inked(forms.Form42.PictureBox1.Image, 800, 1290 + 100, 500, 400))
+        ' Closing the set closes the sheets it opened.
+        f.Close()
+        Assert.False(forms.Form42.Visible Or forms.Form43.Visible)
     End Sub
 
     <Fact>

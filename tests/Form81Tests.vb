@@ -54,7 +54,7 @@ Public Class Form81Tests
     End Sub
 
     ''' <summary>
-    ''' An empty or out-of-range code shows the code's message and stops before any sheet opens; an
+    ''' An empty, out-of-range or non-numeric code shows the code's message and stops before any sheet opens; an
     ''' out-of-range one is cleared.
     ''' </summary>
     <Fact>
@@ -67,6 +67,12 @@ Public Class Form81Tests
         Assert.Equal(1, Answering(Sub() f.Form81.Button1.PerformClick()))
         Assert.Equal("", f.Form81.TextBox1.Text)
         f.Form81.TextBox1.Text = "611"
+        Assert.Equal(1, Answering(Sub() f.Form81.Button3.PerformClick()))
+        Assert.Equal("", f.Form81.TextBox1.Text)
+        ' Pasted text that is no number is out of range too.
+        f.Form81.TextBox1.Text = "1a"
+        Assert.Equal(1, Answering(Sub() f.Form81.Button1.PerformClick()))
+        f.Form81.TextBox1.Text = "1a"
         Assert.Equal(1, Answering(Sub() f.Form81.Button3.PerformClick()))
         Assert.Equal("", f.Form81.TextBox1.Text)
         Assert.False(Application.OpenForms.Cast(Of Form)().Any(Function(x) x.Name = "Form82"))
