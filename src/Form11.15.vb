@@ -317,7 +317,7 @@ Partial Public Class Form11
 
     End Sub
 
-    Private Sub Form71_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+    Private Sub Form11_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         Form12.Close()
         Form13.Close()
         Form15.Close()

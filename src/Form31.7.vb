@@ -467,7 +467,7 @@ Partial Public Class Form31
     ''' The helper windows are default instances, so they are closed here so they do not stay open
     ''' after this form goes away. Closing one that is not open does nothing.
     ''' </summary>
-    Private Sub Form71_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+    Private Sub Form31_Closed(sender As Object, e As EventArgs) Handles Me.Closed
 
         Form109.Close()
 

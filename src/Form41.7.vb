@@ -184,7 +184,7 @@ Partial Public Class Form41
     ''' <summary>
     ''' Closing this form also closes the forms it opens.
     ''' </summary>
-    Private Sub Form71_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+    Private Sub Form41_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         Form108.Close()
         Form42.Close()
         Form43.Close()

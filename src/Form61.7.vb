@@ -470,7 +470,7 @@ Partial Public Class Form61
     ''' <summary>
     ''' This handler runs on this form's own Closed event and closes the companion forms with it.
     ''' </summary>
-    Private Sub Form71_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+    Private Sub Form61_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         Form109.Close()
         Form103.Close()
         Form106.Close()
