@@ -126,23 +126,23 @@ Partial Public Class Form81
             Dim value As Integer
             If Not Integer.TryParse(TextBox1.Text, value) Then value = 0
             If value >= 101 And value <= 110 Then
-                TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
-                TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
+                TextBox2.Text = (value + 1).ToString
+                TextBox3.Text = (value + 2).ToString
             ElseIf value >= 201 And value <= 210 Then
-                TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
-                TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
+                TextBox2.Text = (value + 1).ToString
+                TextBox3.Text = (value + 2).ToString
             ElseIf value >= 301 And value <= 310 Then
-                TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
-                TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
+                TextBox2.Text = (value + 1).ToString
+                TextBox3.Text = (value + 2).ToString
             ElseIf value >= 401 And value <= 410 Then
-                TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
-                TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
+                TextBox2.Text = (value + 1).ToString
+                TextBox3.Text = (value + 2).ToString
             ElseIf value >= 501 And value <= 510 Then
-                TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
-                TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
+                TextBox2.Text = (value + 1).ToString
+                TextBox3.Text = (value + 2).ToString
             ElseIf value >= 601 And value <= 610 Then
-                TextBox2.Text = (Integer.Parse(TextBox1.Text) + 1).ToString
-                TextBox3.Text = (Integer.Parse(TextBox1.Text) + 2).ToString
+                TextBox2.Text = (value + 1).ToString
+                TextBox3.Text = (value + 2).ToString
             Else
                 ' Out of range, only the first box is emptied and refocused; the other two keep
                 ' their last values.
