@@ -199,6 +199,8 @@ Partial Public Class Form81
                     mkota(idx) = Form11.mkota(idx)
                 Next idx
                 pic = Form11.pic
+                img4 = Form11.img4
+                img5 = Form11.img5
             ' Chapter 2 codes 201–212 call Form21.mon1 through mon12 in order.
             Case "201"
                 Form21.mon1()
@@ -209,8 +211,8 @@ Partial Public Class Form81
                     mkota(idx) = Form21.mkota(idx)
                 Next idx
                 pic = Form21.pic
-                img4 = Form11.img4
-                img5 = Form11.img5
+                img4 = Form21.img4
+                img5 = Form21.img5
             Case "202"
                 Form21.mon2()
                 For idx = 1 To 20
@@ -342,6 +344,8 @@ Partial Public Class Form81
                     mkota(idx) = Form31.mkota(idx)
                 Next idx
                 pic = Form31.pic
+                img4 = Form31.img4
+                img5 = Form31.img5
             Case "302"
                 Form31.mon2()
                 For idx = 1 To 20
@@ -606,8 +610,8 @@ Partial Public Class Form81
                     mkota(idx) = Form51.mkota(idx)
                 Next idx
                 pic = Form51.pic
-                img4 = Form41.img4
-                img5 = Form41.img5
+                img4 = Form51.img4
+                img5 = Form51.img5
             Case "502"
                 Form51.mon2()
                 For idx = 1 To 20
@@ -617,8 +621,8 @@ Partial Public Class Form81
                     mkota(idx) = Form51.mkota(idx)
                 Next idx
                 pic = Form51.pic
-                img4 = Form41.img4
-                img5 = Form41.img5
+                img4 = Form51.img4
+                img5 = Form51.img5
             Case "503"
                 Form51.mon3()
                 For idx = 1 To 20
@@ -639,8 +643,8 @@ Partial Public Class Form81
                     mkota(idx) = Form51.mkota(idx)
                 Next idx
                 pic = Form51.pic
-                img4 = Form41.img4
-                img5 = Form41.img5
+                img4 = Form51.img4
+                img5 = Form51.img5
             Case "505"
                 Form51.mon5()
                 For idx = 1 To 20
@@ -738,6 +742,8 @@ Partial Public Class Form81
                     mkota(idx) = Form61.mkota(idx)
                 Next idx
                 pic = Form61.pic
+                img4 = Form61.img4
+                img5 = Form61.img5
             ' Chapter 6 codes 602–612 call Form61.mon2 through mon12 in order.
             Case "602"
                 Form61.mon2()
@@ -748,8 +754,8 @@ Partial Public Class Form81
                     mkota(idx) = Form61.mkota(idx)
                 Next idx
                 pic = Form61.pic
-                img4 = Form41.img4
-                img5 = Form41.img5
+                img4 = Form61.img4
+                img5 = Form61.img5
             Case "603"
                 Form61.mon3()
                 For idx = 1 To 20
@@ -1058,6 +1064,8 @@ Partial Public Class Form81
                     mkota(idx) = Form11.mkota(idx)
                 Next idx
                 pic = Form11.pic
+                img4 = Form11.img4
+                img5 = Form11.img5
             Case "201"
                 Form21.mon1()
                 For idx = 1 To 20
@@ -1067,8 +1075,8 @@ Partial Public Class Form81
                     mkota(idx) = Form21.mkota(idx)
                 Next idx
                 pic = Form21.pic
-                img4 = Form11.img4
-                img5 = Form11.img5
+                img4 = Form21.img4
+                img5 = Form21.img5
             Case "202"
                 Form21.mon2()
                 For idx = 1 To 20
@@ -1199,6 +1207,8 @@ Partial Public Class Form81
                     mkota(idx) = Form31.mkota(idx)
                 Next idx
                 pic = Form31.pic
+                img4 = Form31.img4
+                img5 = Form31.img5
             Case "302"
                 Form31.mon2()
                 For idx = 1 To 20
@@ -1461,8 +1471,8 @@ Partial Public Class Form81
                     mkota(idx) = Form51.mkota(idx)
                 Next idx
                 pic = Form51.pic
-                img4 = Form41.img4
-                img5 = Form41.img5
+                img4 = Form51.img4
+                img5 = Form51.img5
             Case "502"
                 Form51.mon2()
                 For idx = 1 To 20
@@ -1472,8 +1482,8 @@ Partial Public Class Form81
                     mkota(idx) = Form51.mkota(idx)
                 Next idx
                 pic = Form51.pic
-                img4 = Form41.img4
-                img5 = Form41.img5
+                img4 = Form51.img4
+                img5 = Form51.img5
             Case "503"
                 Form51.mon3()
                 For idx = 1 To 20
@@ -1494,8 +1504,8 @@ Partial Public Class Form81
                     mkota(idx) = Form51.mkota(idx)
                 Next idx
                 pic = Form51.pic
-                img4 = Form41.img4
-                img5 = Form41.img5
+                img4 = Form51.img4
+                img5 = Form51.img5
             Case "505"
                 Form51.mon5()
                 For idx = 1 To 20
@@ -1593,6 +1603,8 @@ Partial Public Class Form81
                     mkota(idx) = Form61.mkota(idx)
                 Next idx
                 pic = Form61.pic
+                img4 = Form61.img4
+                img5 = Form61.img5
             Case "602"
                 Form61.mon2()
                 For idx = 1 To 20
@@ -1602,8 +1614,8 @@ Partial Public Class Form81
                     mkota(idx) = Form61.mkota(idx)
                 Next idx
                 pic = Form61.pic
-                img4 = Form41.img4
-                img5 = Form41.img5
+                img4 = Form61.img4
+                img5 = Form61.img5
             Case "603"
                 Form61.mon3()
                 For idx = 1 To 20
@@ -1908,6 +1920,8 @@ Partial Public Class Form81
                     mkota(idx) = Form11.mkota(idx)
                 Next idx
                 pic = Form11.pic
+                img4 = Form11.img4
+                img5 = Form11.img5
             Case "201"
                 Form21.mon1()
                 For idx = 1 To 20
@@ -1917,8 +1931,8 @@ Partial Public Class Form81
                     mkota(idx) = Form21.mkota(idx)
                 Next idx
                 pic = Form21.pic
-                img4 = Form11.img4
-                img5 = Form11.img5
+                img4 = Form21.img4
+                img5 = Form21.img5
             Case "202"
                 Form21.mon2()
                 For idx = 1 To 20
@@ -2049,6 +2063,8 @@ Partial Public Class Form81
                     mkota(idx) = Form31.mkota(idx)
                 Next idx
                 pic = Form31.pic
+                img4 = Form31.img4
+                img5 = Form31.img5
             Case "302"
                 Form31.mon2()
                 For idx = 1 To 20
@@ -2311,8 +2327,8 @@ Partial Public Class Form81
                     mkota(idx) = Form51.mkota(idx)
                 Next idx
                 pic = Form51.pic
-                img4 = Form41.img4
-                img5 = Form41.img5
+                img4 = Form51.img4
+                img5 = Form51.img5
             Case "502"
                 Form51.mon2()
                 For idx = 1 To 20
@@ -2322,8 +2338,8 @@ Partial Public Class Form81
                     mkota(idx) = Form51.mkota(idx)
                 Next idx
                 pic = Form51.pic
-                img4 = Form41.img4
-                img5 = Form41.img5
+                img4 = Form51.img4
+                img5 = Form51.img5
             Case "503"
                 Form51.mon3()
                 For idx = 1 To 20
@@ -2344,8 +2360,8 @@ Partial Public Class Form81
                     mkota(idx) = Form51.mkota(idx)
                 Next idx
                 pic = Form51.pic
-                img4 = Form41.img4
-                img5 = Form41.img5
+                img4 = Form51.img4
+                img5 = Form51.img5
             Case "505"
                 Form51.mon5()
                 For idx = 1 To 20
@@ -2443,6 +2459,8 @@ Partial Public Class Form81
                     mkota(idx) = Form61.mkota(idx)
                 Next idx
                 pic = Form61.pic
+                img4 = Form61.img4
+                img5 = Form61.img5
             Case "602"
                 Form61.mon2()
                 For idx = 1 To 20
@@ -2452,8 +2470,8 @@ Partial Public Class Form81
                     mkota(idx) = Form61.mkota(idx)
                 Next idx
                 pic = Form61.pic
-                img4 = Form41.img4
-                img5 = Form41.img5
+                img4 = Form61.img4
+                img5 = Form61.img5
             Case "603"
                 Form61.mon3()
                 For idx = 1 To 20

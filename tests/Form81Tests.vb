@@ -24,7 +24,7 @@ Public Class Form81Tests
     End Sub
 
     ''' <summary>
-    ''' 601 runs set 6's first exercise, and 108, which draws only on img5, brings its picture along.
+    ''' 601 runs set 6's first exercise, 108, which draws only on img5, brings its picture along, and each set takes its own img4.
     ''' </summary>
     <Fact>
     Public Sub EachCodeRunsItsOwnExerciseWithItsPictures()
@@ -38,6 +38,17 @@ Public Class Form81Tests
         Assert.Equal(f.Form61.monst(1), f.Form81.mondai(1))
         Assert.Equal(1, f.Form81.moniti(34))
         Assert.True(Inked(f.Form81.img52, 400, 0, 900, 600))
+        f.Form81.Close()
+        ' 106 draws lines on Form11's img4; the sets after it bring their own img4, which has none.
+        Dim lines = Function(b As Bitmap) Enumerable.Range(0, 360000).Any(Function(i) b.GetPixel(i Mod 600, i \ 600).A = 255 AndAlso b.GetPixel(i Mod 600, i \ 600).GetBrightness() < 0.5)
+        f.Form81.Show()
+        f.Form81.TextBox1.Text = "106"
+        f.Form81.TextBox2.Text = "301"
+        f.Form81.TextBox3.Text = "201"
+        f.Form81.Button1.PerformClick()
+        Assert.True(lines(f.Form81.g4kan1))
+        Assert.False(lines(f.Form81.g4kan2))
+        Assert.Same(f.Form21.img4, f.Form81.img4)
         f.Form81.Close()
     End Sub
 
